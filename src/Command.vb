@@ -610,8 +610,8 @@ Public Class Command
                             cmdLine = RTrim(cmdLine)
                             cmdLine &= _arrayDelimiter
 
-                            For Each val In _orderByDirs
-                                cmdLine &= val + " "
+                            For Each orderDir In _orderByDirs
+                                cmdLine &= orderDir + " "
                             Next
                             cmdLine = RTrim(cmdLine)
                         End If

@@ -250,7 +250,7 @@ Class Connector
             ' The .keys file is rewritten completely (append False) and only when something was
             ' committed. Each line is the stored value directly followed by the key.
             If (changesCommitted > 0) Then
-                Dim keyWriter As New StreamWriter(AppDirectory() & cmd.DataType & ".keys", False, Encoding.ASCII)
+                Dim keyWriter As New StreamWriter(AppDirectory & cmd.DataType & ".keys", False, Encoding.ASCII)
                 For Each key As String In keys.Keys
                     keyWriter.WriteLine(keys(key) & key)
                 Next
@@ -259,7 +259,7 @@ Class Connector
 
             ' The .retry file is appended to, so earlier retry entries are kept.
             If (retryRows.Count > 0) Then
-                Dim retryWriter As New StreamWriter(AppDirectory() & cmd.DataType & ".retry", True, Encoding.ASCII)
+                Dim retryWriter As New StreamWriter(AppDirectory & cmd.DataType & ".retry", True, Encoding.ASCII)
                 For Each rr As FindChanges.RetryInfo In retryRows
                     retryWriter.WriteLine(rr.ToString())
                 Next
@@ -407,7 +407,7 @@ Class Connector
             Next
 
             If (retryRows.Count > 0) Then
-                Dim retryWriter As New StreamWriter(AppDirectory() & cmd.DataType & ".retry", True, Encoding.ASCII)
+                Dim retryWriter As New StreamWriter(AppDirectory & cmd.DataType & ".retry", True, Encoding.ASCII)
                 For Each rr As FindChanges.RetryInfo In retryRows
                     retryWriter.WriteLine(rr.ToString())
                 Next
@@ -607,7 +607,7 @@ Class Connector
             End While
 
             If (changesCommitted > 0) Then
-                Dim keyWriter As New StreamWriter(AppDirectory() & cmd.DataType & ".keys", False, Encoding.ASCII)
+                Dim keyWriter As New StreamWriter(AppDirectory & cmd.DataType & ".keys", False, Encoding.ASCII)
                 For Each key As String In keys.Keys
                     keyWriter.WriteLine(keys(key) & key)
                 Next
@@ -615,7 +615,7 @@ Class Connector
             End If
 
             If (retryRows.Count > 0) Then
-                Dim retryWriter As New StreamWriter(AppDirectory() & cmd.DataType & ".retry", True, Encoding.ASCII)
+                Dim retryWriter As New StreamWriter(AppDirectory & cmd.DataType & ".retry", True, Encoding.ASCII)
                 For Each rr As FindChanges.RetryInfo In retryRows
                     retryWriter.WriteLine(rr.ToString())
                 Next

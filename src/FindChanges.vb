@@ -9,7 +9,7 @@ Class FindChanges
   ''' _rowHashes, _rowKeys and _rowNextRetryInterval refers to one row. Returns Nothing when a
   ''' required key column is missing.
   ''' </summary>
-  Shared Function GetChanges(cmd As Command, ByRef con As Connector, ByRef htKeys As Hashtable, ByRef _rowHashes() As String, ByRef _rowKeys() As String, ByRef _rowNextRetryInterval() As Integer, Optional worker As CustomBackgroundWorker = Nothing) As String()()
+  Shared Function FindChanges(cmd As Command, ByRef con As Connector, ByRef htKeys As Hashtable, ByRef _rowHashes() As String, ByRef _rowKeys() As String, ByRef _rowNextRetryInterval() As Integer, Optional worker As CustomBackgroundWorker = Nothing) As String()()
     htKeys = New Hashtable
     Dim importData As String()()
     Dim rowHashes As New ArrayList, rowKeys As New ArrayList, rowNextRetryInterval As New ArrayList, retryInfos As New Hashtable

@@ -121,6 +121,8 @@ Public Class Output
             Catch ex As System.IO.IOException
 
                 'Nothing to do
+            Catch ex As NotSupportedException
+
             End Try
 
             'Don't directly output the message to the std function, because the message may contain formatting chars
@@ -182,6 +184,8 @@ Public Class Output
             Catch ex As ArgumentOutOfRangeException
 
             Catch ex As System.IO.IOException
+
+            Catch ex As NotSupportedException
 
             End Try
 

@@ -22,9 +22,9 @@ Partial Class userControlProgress
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.btnCancel = New AccordionControl.Ambiance_Button_2()
-        Me.pbWorkerProgress = New AccordionControl.Ambiance_ProgressBar()
-        Me.lblStatus = New AccordionControl.Ambiance_Label()
+        Me.btnCancel = New Snap.Ambiance_Button_2()
+        Me.pbWorkerProgress = New Snap.Ambiance_ProgressBar()
+        Me.lblStatus = New Snap.Ambiance_Label()
         Me.SuspendLayout()
         '
         'btnCancel
@@ -54,7 +54,7 @@ Partial Class userControlProgress
         Me.pbWorkerProgress.Size = New System.Drawing.Size(273, 20)
         Me.pbWorkerProgress.TabIndex = 3
         Me.pbWorkerProgress.Value = 0
-        Me.pbWorkerProgress.ValueAlignment = AccordionControl.Ambiance_ProgressBar.Alignment.Right
+        Me.pbWorkerProgress.ValueAlignment = Snap.Ambiance_ProgressBar.Alignment.Right
         '
         'lblStatus
         '
@@ -81,8 +81,8 @@ Partial Class userControlProgress
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents pbWorkerProgress As AccordionControl.Ambiance_ProgressBar
-    Friend WithEvents lblStatus As AccordionControl.Ambiance_Label
-    Friend WithEvents btnCancel As AccordionControl.Ambiance_Button_2
+    Friend WithEvents pbWorkerProgress As Snap.Ambiance_ProgressBar
+    Friend WithEvents lblStatus As Snap.Ambiance_Label
+    Friend WithEvents btnCancel As Snap.Ambiance_Button_2
 
 End Class
