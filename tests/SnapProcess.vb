@@ -1,0 +1,60 @@
+''' <summary>
+''' Runs Snap.exe under Mono the way a user does, with its own home folder so that ~/SNAP starts
+''' empty, and gives back what it printed and its exit code.
+''' </summary>
+Public Class SnapProcess
+    Public Const Host As String = "127.0.0.1"
+    Public Shared ReadOnly User As String = If(Environment.GetEnvironmentVariable("SNAP_WS_USER"), "snap")
+    Public Shared ReadOnly Password As String = If(Environment.GetEnvironmentVariable("SNAP_WS_PASSWORD"), "snap-pass")
+
+    Public ReadOnly Home As String
+    Public ExitCode As Integer
+    Public StdOut As String
+    Public StdErr As String
+
+    Public Sub New()
+        Home = Path.Combine(Path.GetTempPath(), "snaptest-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Home)
+    End Sub
+
+    ''' <summary>
+    ''' The program's folder, ~/SNAP, where it keeps .keys, .retry and log files.
+    ''' </summary>
+    Public ReadOnly Property SnapDir As String
+        Get
+            Return Path.Combine(Home, "SNAP")
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Runs with the given arguments; withLogin adds the stand-in service's host and credentials.
+    ''' </summary>
+    Public Function Run(withLogin As Boolean, ParamArray args() As String) As SnapProcess
+        Dim all As New List(Of String)(args)
+        If withLogin Then all.AddRange({"/host", Host, "/username", User, "/password", Password})
+        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Snap.exe")
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & String.Join(" ", all.Select(Function(a) """" & a & """")))
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        psi.RedirectStandardError = True
+        psi.RedirectStandardInput = True
+        psi.WorkingDirectory = Home
+        psi.EnvironmentVariables("HOME") = Home
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using p = Process.Start(psi)
+            p.StandardInput.Close()
+            Dim errTask = p.StandardError.ReadToEndAsync()
+            StdOut = p.StandardOutput.ReadToEnd()
+            StdErr = errTask.Result
+            p.WaitForExit()
+            ExitCode = p.ExitCode
+        End Using
+        Return Me
+    End Function
+
+    Public Function WriteFile(name As String, ParamArray lines() As String) As String
+        Dim file = Path.Combine(Home, name)
+        System.IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+End Class
