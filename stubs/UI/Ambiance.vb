@@ -217,12 +217,17 @@ End Class
 
 ''' <summary>
 ''' A standard CheckBox whose CheckedChanged passes one argument, EventArgs.Empty, so that handlers
-''' written as (sender As Object) and as (ByVal e As EventArgs) both take it.
+''' written as (sender As Object) and as (ByVal e As EventArgs) both take it. It sizes itself to
+''' its text, which the designers' 15 px height would cut off.
 ''' </summary>
 Public Class Ambiance_CheckBox
     Inherits CheckBox
 
     Public Shadows Event CheckedChanged(ByVal e As EventArgs)
+
+    Public Sub New()
+        AutoSize = True
+    End Sub
 
     Protected Overrides Sub OnCheckedChanged(e As EventArgs)
         MyBase.OnCheckedChanged(e)
@@ -233,12 +238,17 @@ End Class
 ''' <summary>
 ''' A standard RadioButton (the buttons of one container exclude each other) whose CheckedChanged
 ''' passes one argument, EventArgs.Empty, so that handlers written as (sender As Object) and as
-''' (ByVal e As EventArgs) both take it.
+''' (ByVal e As EventArgs) both take it. It sizes itself to its text, which the designers' 15 px
+''' height would cut off.
 ''' </summary>
 Public Class Ambiance_RadioButton
     Inherits RadioButton
 
     Public Shadows Event CheckedChanged(ByVal e As EventArgs)
+
+    Public Sub New()
+        AutoSize = True
+    End Sub
 
     Protected Overrides Sub OnCheckedChanged(e As EventArgs)
         MyBase.OnCheckedChanged(e)
