@@ -12,7 +12,8 @@ Public Class Ambiance_ThemeContainer
     Inherits Panel
 
     Private dragStart As Point
-    Private dragSize As Size
+    ''' <summary>The form's size (resizing) or location (moving) when the drag began.</summary>
+    Private dragFrom As Size
     Private resizing As Boolean
     Private dragging As Boolean
 
@@ -69,7 +70,7 @@ Public Class Ambiance_ThemeContainer
         resizing = InGrip(e.Location)
         dragging = Not resizing AndAlso e.Y < Padding.Top
         dragStart = Control.MousePosition
-        dragSize = If(resizing, f.Size, New Size(f.Location))
+        dragFrom = If(resizing, f.Size, New Size(f.Location))
     End Sub
 
     Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
@@ -80,9 +81,9 @@ Public Class Ambiance_ThemeContainer
         Dim dx As Integer = Control.MousePosition.X - dragStart.X
         Dim dy As Integer = Control.MousePosition.Y - dragStart.Y
         If resizing Then
-            f.Size = New Size(dragSize.Width + dx, dragSize.Height + dy)
+            f.Size = New Size(dragFrom.Width + dx, dragFrom.Height + dy)
         ElseIf dragging Then
-            f.Location = New Point(dragSize.Width + dx, dragSize.Height + dy)
+            f.Location = New Point(dragFrom.Width + dx, dragFrom.Height + dy)
         End If
     End Sub
 
