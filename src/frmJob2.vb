@@ -94,8 +94,8 @@ Public Class frmJob2
                     ' the data type's required columns. Without it, the saved columns would be
                     ' appended after those defaults.
                     lstUsed.Items.Clear()
-                    For Each str In cmd.Columns.Split(New Char() {","c})
-                        lstUsed.Items.Add(str)
+                    For Each colName In cmd.Columns.Split(New Char() {","c})
+                        lstUsed.Items.Add(colName)
                     Next
                     cmd.ColumnTypes = ColumnTypesList()
                     btnNext3_Click(Nothing, Nothing)
@@ -187,7 +187,7 @@ Public Class frmJob2
     End Sub
     Private Sub MakeJobFromTemplate(ByVal template As SCOUT_Dump.JobTemplate)
         ' Enum.Parse throws if template.direction is not the name of a Direction member.
-        cmd = New Command([Enum].Parse(GetType(Direction), template.direction))
+        cmd = New Command(CType([Enum].Parse(GetType(Direction), template.direction), Direction))
         cmd.DataType = template.dataType
         For Each c As Control In gb1.Controls
             If TypeOf (c) Is Ambiance_RadioButton Then
@@ -204,9 +204,9 @@ Public Class frmJob2
 
         cmbDataType.Text = cmd.DataType
         btnNext2_Click(Nothing, Nothing)
-        For Each str In template.columns.Split(New Char() {","c})
-            If str.EndsWith(",") Then str = str.Substring(0, str.Length - 2)
-            lstUsed.Items.Add(str)
+        For Each colName In template.columns.Split(New Char() {","c})
+            If colName.EndsWith(",") Then colName = colName.Substring(0, colName.Length - 2)
+            lstUsed.Items.Add(colName)
         Next
         cmd.Columns = ColumnList()
         cmd.ColumnTypes = ColumnTypesList()
