@@ -334,7 +334,7 @@ Class Connector
             Dim cols = cmd.Columns.Split(",") 'Makes it faster. It was slow
 
             Dim Printr As New Printer(cmd.Printer)
-            Dim currentRow As Integer = 0
+            Dim currentRow As Integer = If(cmd.HasHeaders, 1, 0)
             Dim cancellationRequested As Boolean = False
             Dim labels As New List(Of String)
             For Each row As String() In total
@@ -343,8 +343,8 @@ Class Connector
                 End If
 
 
-                ' The first row is the header when HasHeaders is set. It is skipped once and is
-                ' not counted in currentRow.
+                ' The first row is the header when HasHeaders is set. It is skipped once, and
+                ' currentRow starts at 1 then, so it indexes total, linenum, values and rows.
                 If (cmd.HasHeaders AndAlso Not _2nd_row) Then
                     _2nd_row = True
                 Else
@@ -394,11 +394,11 @@ Class Connector
                 End If
             Next
 
-            ' BlockUntilFinished keeps the retry file and summary from being written before the
+            ' Waiting on Finished keeps the retry file and summary from being written before the
             ' print queue is done.
             Dim q As PrintQueue = New PrintQueue(labels, Printr, worker)
             q.Execute()
-            worker.BlockUntilFinished()
+            q.Finished.WaitOne()
 
             For Each fr As SCOUT_Dump.FailedRow In failedRows
                 If (fr._retryRowIfUnchanged) Then

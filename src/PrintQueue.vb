@@ -18,6 +18,10 @@ Public Class PrintQueue
     Private _timer As Timer
     Private _worker As CustomBackgroundWorker
     Private _initialCount As Integer
+    ''' <summary>
+    ''' Set once the queue is done: last label sent, job cancelled, or nothing to send.
+    ''' </summary>
+    Public Finished As New Threading.ManualResetEvent(False)
 
     Public Sub New( _
                    ByVal LabelStrs As List(Of String), _
@@ -37,9 +41,9 @@ Public Class PrintQueue
     End Sub
 
     Public Sub Execute()
-        ' With an empty queue the timer never starts. This returns at once while printing
-        ' continues on timer ticks.
-        If _labelQueue.Count > 0 Then _timer.Start()
+        ' With an empty queue the timer never starts and the queue is done at once. Otherwise
+        ' this returns at once while printing continues on timer ticks.
+        If _labelQueue.Count > 0 Then _timer.Start() Else Dispose()
     End Sub
 
     Private Sub _timer_Elapsed(ByVal sender As Object, ByVal e As EventArgs)
@@ -48,6 +52,8 @@ Public Class PrintQueue
             Me.Dispose()
             Exit Sub
         End If
+        ' When the last label threw, the queue is empty but not disposed: the queue ends here.
+        If _labelQueue.Count = 0 Then Dispose() : Exit Sub
 
         Dim j As String = _labelQueue.Dequeue
 
@@ -81,6 +87,7 @@ Public Class PrintQueue
             ' Disposing the timer stops further ticks. This runs on both dispose paths.
             _timer.Dispose()
             _labelQueue.Clear()
+            Finished.Set()
         End If
         Me.disposedValue = True
     End Sub
