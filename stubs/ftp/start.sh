@@ -16,7 +16,7 @@ if [ ! -f "$DIR/bin/ftp.exe" ] || [ -n "$(find "$DIR" -maxdepth 1 -name '*.vb*' 
 fi
 chmod +x "$DIR/bin/ftp.exe"   # Mono's Process.Start finds a program on PATH only when it is executable
 if up; then echo "FTP server already answering on 127.0.0.1:$PORT"; exit 0; fi
-mkdir -p "$ROOT"
+mkdir -p "$ROOT" "$HOME/.snap-stubs"
 nohup /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p "$PORT" -u "$FTPUSER" -P "$FTPPASS" -d "$ROOT" -w \
     >"$HOME/.snap-stubs/ftp-server.log" 2>&1 &
 for i in $(seq 1 100); do
