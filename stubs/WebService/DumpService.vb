@@ -46,14 +46,16 @@ Public Class DumpService
     End Function
 
     ''' <summary>
-    ''' Column name first, its type second, then required yes/no (the key columns).
+    ''' Column name first, its type second, then required yes/no (the key columns). An unknown
+    ''' data type gives no rows, so an import of it reaches ImportDelimited2 and its message.
     ''' </summary>
     <OperationContract(Action:=Ns & "/GetColumnInfo")>
     Public Function GetColumnInfo(dataType As String, direction As String) As <XmlElement("GetColumnInfoResult")> DataSet
         SyncLock _store.Lock
-            Dim t As TypeDef = FindType(dataType, direction)
-            Return Store.Table("Columns", {"ColumnName", "Type", "required"},
-                               _store.ColumnsFor(t, direction).Select(Function(c) New Object() {c.Name, c.Type, If(c.Key, "yes", "no")}))
+            Dim t As TypeDef = Nothing
+            _store.TypesFor(direction).TryGetValue(If(dataType, ""), t)
+            Return Store.Table("Columns", {"ColumnName", "Type", "required"}, If(t Is Nothing, Enumerable.Empty(Of Object()),
+                               _store.ColumnsFor(t, direction).Select(Function(c) New Object() {c.Name, c.Type, If(c.Key, "yes", "no")})))
         End SyncLock
     End Function
 
@@ -197,14 +199,6 @@ Public Class DumpService
             Throw New FaultException(String.Format("No template named '{0}'", templateName))
         End If
         Return id
-    End Function
-
-    Private Function FindType(dataType As String, direction As String) As TypeDef
-        Dim t As TypeDef = Nothing
-        If Not _store.TypesFor(direction).TryGetValue(If(dataType, ""), t) Then
-            Throw New FaultException(String.Format("Unknown data type '{0}' for {1}", dataType, direction))
-        End If
-        Return t
     End Function
 
     Private Function FindByName(type As String, column As String, value As String) As Dictionary(Of String, String)

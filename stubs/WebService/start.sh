@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Stand-in for the SCOUT eTrack web service: starts it in the background (idempotent).
-# Makes a self-signed certificate for localhost / 127.0.0.1 in ~/.snap-stubs/ if missing and adds
+# Makes a self-signed certificate for localhost / 127.0.0.1 in ~/.snap-stubs/ if missing (127.0.0.1
+# also as a DNS name: Mono checks an IP address against DNS names only) and adds
 # it to the machine's trust (update-ca-certificates also fills Mono's store), builds the service
 # if needed, starts it and waits until it answers.
 # Usage: start.sh [--Stub:Name=value ...]   (extra settings for the service, e.g. --Stub:Password=x)
@@ -30,7 +31,7 @@ fi
 mkdir -p "$state"
 if [ ! -s "$cert" ] || [ ! -s "$key" ]; then
     openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=localhost" \
-        -addext "subjectAltName=DNS:localhost,IP:127.0.0.1" \
+        -addext "subjectAltName=DNS:localhost,IP:127.0.0.1,DNS:127.0.0.1" \
         -addext "basicConstraints=critical,CA:TRUE" \
         -keyout "$key" -out "$cert" >/dev/null 2>&1 || { echo "openssl failed to make $cert" >&2; exit 1; }
 fi
@@ -38,6 +39,9 @@ trusted=/usr/local/share/ca-certificates/snap-stubs-localhost.crt
 if ! cmp -s "$cert" "$trusted"; then
     cp "$cert" "$trusted" && update-ca-certificates >/dev/null 2>&1 \
         || { echo "Could not add $cert to the machine's trust" >&2; exit 1; }
+    # The Debian hook's cert-sync drops a replaced certificate of the same subject from Mono's
+    # BTLS store without adding the new one; a second pass adds it.
+    if command -v cert-sync >/dev/null; then cert-sync /etc/ssl/certs/ca-certificates.crt >/dev/null 2>&1; fi
 fi
 
 dll="$here/bin/Release/net10.0/WebService.dll"
