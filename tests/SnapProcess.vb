@@ -4,8 +4,8 @@
 ''' </summary>
 Public Class SnapProcess
     Public Const Host As String = "127.0.0.1"
-    Public Shared ReadOnly User As String = If(Environment.GetEnvironmentVariable("SNAP_WS_USER"), "snap")
-    Public Shared ReadOnly Password As String = If(Environment.GetEnvironmentVariable("SNAP_WS_PASSWORD"), "snap-pass")
+    Public Const User As String = "snapuser"
+    Public Const Password As String = "snappass"
 
     Public ReadOnly Home As String
     Public ExitCode As Integer

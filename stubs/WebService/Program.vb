@@ -1,4 +1,4 @@
-' Stand-in for the SCOUT eTrack web service: hosts Dump.asmx and notification.asmx (SOAP 1.1 by
+' Stand-in for the program's web service: hosts Dump.asmx and notification.asmx (SOAP 1.1 by
 ' SoapCore) on Kestrel, http and https, on this machine's loopback addresses only, with HTTP basic
 ' credentials. Settings: section "Stub" of appsettings.json, or arguments like --Stub:Password=x.
 

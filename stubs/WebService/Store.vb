@@ -1,4 +1,4 @@
-' Stand-in for the SCOUT eTrack web service: the catalogue of data types, the in-memory rows,
+' Stand-in for the program's web service: the catalogue of data types, the in-memory rows,
 ' the daily quota and the templates that DumpService and NotificationService work on.
 
 ''' <summary>

@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Stand-in for the SCOUT eTrack web service: starts it in the background (idempotent).
+# Stand-in for the program's web service: starts it in the background (idempotent).
 # Makes a self-signed certificate for localhost / 127.0.0.1 in ~/.snap-stubs/ if missing (127.0.0.1
 # also as a DNS name: Mono checks an IP address against DNS names only) and adds
 # it to the machine's trust (update-ca-certificates also fills Mono's store), builds the service
