@@ -1,4 +1,4 @@
-' Stand-in for the SCOUT eTrack web service's Dump.asmx: the operations the SCOUT_Dump.Dump proxy
+' Stand-in for the program's web service: Dump.asmx: the operations the SCOUT_Dump.Dump proxy
 ' calls, served by SoapCore, on the rows held in Store.
 
 ''' <summary>One rejected row of an import or delete (element names as the proxy reads them).</summary>

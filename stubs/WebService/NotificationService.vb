@@ -1,4 +1,4 @@
-' Stand-in for the program's web service's notification.asmx: the label operations that
+' Stand-in for the program's web service: notification.asmx: the label operations that
 ' Connector.Print calls, filling the label templates of Store with given or stored values.
 
 <ServiceContract(Name:="notificationSoap", [Namespace]:=NotificationService.Ns)>
