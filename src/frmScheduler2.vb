@@ -288,6 +288,69 @@ Partial Public Class frmScheduler2
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' Registers the chosen job with one trigger per run time: with repetition (weekly only) every
+    ''' numInterval minutes or hours from dtpRepStart to dtpRepEnd, otherwise dtpTime alone. An
+    ''' edited job's old task is replaced, since CreateTask first deletes the parts of its hash.
+    ''' </summary>
+    Private Sub btnDone_Click(sender As Object, e As EventArgs)
+        Dim times As New List(Of DateTime)
+        Dim repDetails As TaskDetails = Nothing
+        If freq = Scheduler.Frequency.Weekly AndAlso chkRepitition.Checked Then
+            Dim interval As TimeSpan = If(timeType = Scheduler.TimeTypes.Minute, TimeSpan.FromMinutes(numInterval.Value), TimeSpan.FromHours(numInterval.Value))
+            Dim repStart As DateTime = Date.Today + dtpRepStart.Value.TimeOfDay
+            Dim repEnd As DateTime = Date.Today + dtpRepEnd.Value.TimeOfDay
+            Dim runAt As DateTime = repStart
+            Do
+                times.Add(runAt)
+                runAt += interval
+            Loop While interval.Ticks > 0 AndAlso runAt <= repEnd
+            ' The fifth description field, read back by Scheduler.ParseDescriptionFields:
+            ' "00:30:00 Minute 12/1/2014 9:00:00 AM 12/1/2014 5:00:00 PM".
+            repDetails = New TaskDetails
+            repDetails.repDesc = interval.ToString() & " " & timeType.ToString() & " " & repStart.ToString() & " " & repEnd.ToString()
+        Else
+            times.Add(dtpTime.Value)
+        End If
+
+        Dim weekDays As DaysOfTheWeek = 0
+        If chkSun.Checked Then weekDays = weekDays Or DaysOfTheWeek.Sunday
+        If chkMon.Checked Then weekDays = weekDays Or DaysOfTheWeek.Monday
+        If chkTues.Checked Then weekDays = weekDays Or DaysOfTheWeek.Tuesday
+        If chkWed.Checked Then weekDays = weekDays Or DaysOfTheWeek.Wednesday
+        If chkThurs.Checked Then weekDays = weekDays Or DaysOfTheWeek.Thursday
+        If chkFri.Checked Then weekDays = weekDays Or DaysOfTheWeek.Friday
+        If chkSat.Checked Then weekDays = weekDays Or DaysOfTheWeek.Saturday
+
+        Dim trigs As New List(Of Trigger)
+        For Each runAt As DateTime In times
+            Dim trig As Trigger
+            Select Case freq
+                Case Scheduler.Frequency.Daily
+                    trig = New DailyTrigger(numRecurs.Value)
+                Case Scheduler.Frequency.Weekly
+                    trig = New WeeklyTrigger(weekDays, numRecurs.Value)
+                Case Else
+                    If rbDays.Checked Then
+                        trig = New MonthlyDOWTrigger(days, months, weeks)
+                    Else
+                        trig = New MonthlyTrigger(dates, months, runOnLastDay)
+                    End If
+            End Select
+            trig.StartBoundary = runAt
+            trigs.Add(trig)
+        Next
+
+        Try
+            ' cmd is a Command or a MasterJob; the matching CreateTask overload is picked at run time.
+            sched.CreateTask(cmd, trigs, txtName.Text, txtDesc.Text, repDetails)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
+        Me.Close()
+    End Sub
+
     Private Sub monthlyMonths_SelectedIndexChanged(sender As Object, e As EventArgs) Handles monthlyMonths.SelectedIndexChanged
         Me.months = CType(Me.monthlyMonths.CheckedFlagValue, MonthsOfTheYear)
     End Sub
@@ -302,10 +365,11 @@ Partial Public Class frmScheduler2
 
     Private Sub monthlyDays_SelectedItemsChanged(sender As Object, e As EventArgs) Handles monthlyDays.SelectedItemsChanged
         Dim daysList As New List(Of Integer)(31)
+        runOnLastDay = False
         For index = 0 To Me.monthlyDays.SelectedItems.Length - 1 Step 1
             Dim item As String = CType(monthlyDays.SelectedItems(index), TextValueItem(Of Object)).Value
             If CType(monthlyDays.SelectedItems(index), TextValueItem(Of Object)).Value.ToString() = "Last" Then
-                runOnLastDay = Not runOnLastDay
+                runOnLastDay = True
             Else
                 daysList.Add(CType(monthlyDays.SelectedItems(index), TextValueItem(Of Object)).Value)
             End If

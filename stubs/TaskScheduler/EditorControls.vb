@@ -26,7 +26,7 @@ Namespace Microsoft.Win32.TaskScheduler
     End Class
 
     ''' <summary>
-    ''' A read-only text box with a button; either drops down the control the subclass gives to
+    ''' A read-only text box with a button; a click on either drops down the control the subclass gives to
     ''' SetDropDownControl, sized as DropDownSizeMode says.
     ''' </summary>
     Public Class CustomComboBox
@@ -40,8 +40,12 @@ Namespace Microsoft.Win32.TaskScheduler
 
         Private ReadOnly _textBox As New TextBox With {.ReadOnly = True, .Dock = DockStyle.Fill, .BackColor = SystemColors.Window}
         Private ReadOnly _button As New Button With {.Text = "v", .Dock = DockStyle.Right, .Width = 22}
-        Private ReadOnly _dropDown As New ToolStripDropDown With {.Padding = Padding.Empty}
-        Private _host As ToolStripControlHost
+        ''' <summary>
+        ''' The drop-down: a borderless window under the box, hidden again by a mouse press outside
+        ''' it (the filter) or on the button.
+        ''' </summary>
+        Private ReadOnly _popup As New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual}
+        Private ReadOnly _filter As OutsideClickFilter
 
         ''' <summary>
         ''' Kept for the designer; the drop-down is not resizable here.
@@ -56,11 +60,18 @@ Namespace Microsoft.Win32.TaskScheduler
             Controls.Add(_button)
             AddHandler _button.Click, AddressOf ShowDropDown
             AddHandler _textBox.Click, AddressOf ShowDropDown
+            _filter = New OutsideClickFilter(Me)
         End Sub
 
         Protected Sub SetDropDownControl(ctl As Control)
-            _host = New ToolStripControlHost(ctl) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False}
-            _dropDown.Items.Add(_host)
+            ctl.Dock = DockStyle.Fill
+            _popup.Controls.Add(ctl)
+        End Sub
+
+        ''' <summary>
+        ''' Runs just before the drop-down shows.
+        ''' </summary>
+        Protected Overridable Sub OnDropDown()
         End Sub
 
         Protected Sub SetDisplayText(text As String)
@@ -68,15 +79,58 @@ Namespace Microsoft.Win32.TaskScheduler
         End Sub
 
         Private Sub ShowDropDown(sender As Object, e As EventArgs)
+            If _popup.Visible Then
+                HideDropDown()
+                Return
+            End If
+            Dim sz As Size
             Select Case DropDownSizeMode
                 Case SizeMode.UseControlSize
-                    _host.Size = ControlSize
+                    sz = ControlSize
                 Case SizeMode.UseDropDownSize
-                    _host.Size = DropSize
+                    sz = DropSize
                 Case Else
-                    _host.Size = New Size(Width, DropSize.Height)
+                    sz = New Size(Width, DropSize.Height)
             End Select
-            _dropDown.Show(Me, New Point(0, Height))
+            _popup.Size = sz
+            _popup.Location = PointToScreen(New Point(0, Height))
+            _popup.Font = Font
+            OnDropDown()
+            _popup.Show(FindForm())
+            Application.AddMessageFilter(_filter)
+        End Sub
+
+        Private Sub HideDropDown()
+            Application.RemoveMessageFilter(_filter)
+            _popup.Hide()
+        End Sub
+
+        Private Class OutsideClickFilter
+            Implements IMessageFilter
+            Private ReadOnly _owner As CustomComboBox
+
+            Public Sub New(owner As CustomComboBox)
+                _owner = owner
+            End Sub
+
+            ''' <summary>
+            ''' A left or right press (client or frame) on any other control hides the drop-down.
+            ''' </summary>
+            Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+                If m.Msg = &H201 OrElse m.Msg = &H204 OrElse m.Msg = &HA1 Then
+                    Dim c As Control = Control.FromChildHandle(m.HWnd)
+                    If c Is Nothing OrElse (c.FindForm() IsNot _owner._popup AndAlso c IsNot _owner._button) Then _owner.HideDropDown()
+                End If
+                Return False
+            End Function
+        End Class
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then
+                Application.RemoveMessageFilter(_filter)
+                _popup.Dispose()
+            End If
+            MyBase.Dispose(disposing)
         End Sub
     End Class
 
@@ -181,6 +235,10 @@ Namespace Microsoft.Win32.TaskScheduler
                 _updating = False
             End Try
             Changed()
+        End Sub
+
+        Protected Overrides Sub OnDropDown()
+            If _list.Items.Count > 0 Then _list.TopIndex = 0
         End Sub
 
         Private Sub List_ItemCheck(sender As Object, e As ItemCheckEventArgs)
