@@ -26,8 +26,8 @@ Namespace Microsoft.Win32.TaskScheduler
     End Class
 
     ''' <summary>
-    ''' A read-only text box with a button; a click on either drops down the control the subclass gives to
-    ''' SetDropDownControl, sized as DropDownSizeMode says.
+    ''' A read-only text box with a button; a click on either drops down the control the subclass
+    ''' gives to SetDropDownControl, sized as DropDownSizeMode says.
     ''' </summary>
     Public Class CustomComboBox
         Inherits UserControl
