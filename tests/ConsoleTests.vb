@@ -4,7 +4,7 @@
 Public Class ConsoleTests
     <Fact>
     Public Sub HelpPrintsTheUsage()
-        Dim p = New SnapProcess().Run(False, "/help", "/username", "u", "/password", "p")
+        Dim p = New SnapProcess().Run(False, "/username", "u", "/password", "p", "/help")
         Assert.Contains("Snap [<action> | <test action>]  [<connection options>]", p.StdOut)
         Assert.Contains("/quota        Show import/export quota.", p.StdOut)
         Assert.Contains("[drive:][path][filename]", p.StdOut)

@@ -30,8 +30,10 @@ Public Class SnapProcess
     ''' Runs with the given arguments; withLogin adds the stand-in service's host and credentials.
     ''' </summary>
     Public Function Run(withLogin As Boolean, ParamArray args() As String) As SnapProcess
-        Dim all As New List(Of String)(args)
+        ' The login goes first: after a job's optional values, the next argument is read as one.
+        Dim all As New List(Of String)
         If withLogin Then all.AddRange({"/host", Host, "/username", User, "/password", Password})
+        all.AddRange(args)
         Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Snap.exe")
         Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & String.Join(" ", all.Select(Function(a) """" & a & """")))
         psi.UseShellExecute = False
