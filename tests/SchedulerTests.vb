@@ -1,0 +1,78 @@
+''' <summary>
+''' Schedules as the Scheduler tab makes them, through Scheduler and the task scheduler stand-in,
+''' which keeps them in ~/SNAP of a home folder of this test's own.
+''' </summary>
+Public Class SchedulerTests
+    Implements IDisposable
+
+    Private ReadOnly _home As String = Environment.GetEnvironmentVariable("HOME")
+    Private ReadOnly _sched As New Snap.Scheduler()
+    Private ReadOnly _cmd As New Snap.Command("Snap.exe /export parts PartName out.csv ""#"" True 100")
+
+    Public Sub New()
+        Dim home = Path.Combine(Path.GetTempPath(), "snapsched-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(home)
+        Environment.SetEnvironmentVariable("HOME", home)
+        Snap.Main.BatchDirectory = home & "/"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("HOME", _home)
+    End Sub
+
+    Private Shared Function Weekly(hour As Integer) As Trigger
+        Return New WeeklyTrigger(DaysOfTheWeek.Monday Or DaysOfTheWeek.Wednesday, 1) With {.StartBoundary = Date.Today.AddHours(hour)}
+    End Function
+
+    <Fact>
+    Public Sub AScheduleIsListedWithItsJobAndDeleted()
+        _sched.CreateTask(_cmd, New List(Of Trigger) From {Weekly(9)}, "My export", "nightly export")
+        Dim task = Assert.Single(_sched.GetAllTasks())
+        Assert.Equal("My export", task.Name)
+        Assert.Equal("nightly export", task.Description)
+        Assert.Equal(_cmd.ToString(), task.cmd.ToString())
+        Assert.Null(task.repDesc)
+        Assert.Equal("At 9:00 AM every Monday, Wednesday of every week", task.Task.Definition.Triggers(0).ToString())
+
+        _sched.DeleteTask(_sched.GetTaskHash(_cmd), 1, True)
+        Assert.Null(_sched.GetAllTasks())
+    End Sub
+
+    <Fact>
+    Public Sub MoreThan48TriggersAreSplitIntoPartsAndReplacedWhenMadeAgain()
+        Dim trigs As New List(Of Trigger)
+        For i = 0 To 99
+            trigs.Add(Weekly(0))
+        Next
+        _sched.CreateTask(_cmd, trigs, "Every few minutes", "parts")
+        Assert.Equal({48, 48, 4}, _sched.GetAllTasks().Select(Function(t) t.Task.Definition.Triggers.Count).ToArray())
+
+        _sched.CreateTask(_cmd, New List(Of Trigger) From {Weekly(9)}, "Every few minutes", "parts")
+        Assert.Single(_sched.GetAllTasks())
+    End Sub
+
+    <Fact>
+    Public Sub TheRepetitionIsReadBackFromTheDescription()
+        Dim rep As New Snap.TaskDetails()
+        rep.repDesc = "00:30:00 Minute " & Date.Today.AddHours(9).ToString() & " " & Date.Today.AddHours(17).ToString()
+        _sched.CreateTask(_cmd, New List(Of Trigger) From {Weekly(9)}, "Repeating", "every half hour", rep)
+        Dim task = Assert.Single(_sched.GetAllTasks())
+        Assert.Equal(TimeSpan.FromMinutes(30), task.repTimeInterval)
+        Assert.Equal(Snap.Scheduler.TimeTypes.Minute, task.reptimeType)
+        Assert.Equal(Date.Today.AddHours(9), task.repStartTime)
+        Assert.Equal(Date.Today.AddHours(17), task.repEndTime)
+        Assert.Equal("every half hour", task.Description)
+    End Sub
+
+    <Fact>
+    Public Sub AJobGroupScheduleRunsItsBatchFile()
+        Dim group As New Snap.MasterJob("Nightly")
+        group.AddCommand(_cmd)
+        group.AddCommand(New Snap.Command("Snap.exe /import parts PartName parts.csv ""#"" True 100"))
+        _sched.CreateTask(group, New List(Of Trigger) From {New DailyTrigger(2) With {.StartBoundary = Date.Today.AddHours(6)}}, "Group", "g")
+        Assert.True(System.IO.File.Exists(Snap.Main.BatchDirectory & "Nightly.bat"))
+        Dim task = Assert.Single(_sched.GetAllTasks())
+        Assert.Same(group, task.cmd)
+        Assert.Equal("Nightly.bat", task.Task.Definition.Actions(0).ToString())
+    End Sub
+End Class
