@@ -4,8 +4,10 @@ set -e
 here=$(cd "$(dirname "$0")" && pwd)
 dotnet build "$here/tests/Snap.Tests.vbproj" -nologo -v q
 bash "$here/stubs/start-all.sh"
-export MONO_IOMAP=all LANG=en_US.UTF-8 PATH="$here/stubs/ftp/bin:$PATH"
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+export MONO_IOMAP=all LANG=en_US.UTF-8 PATH="$here/stubs/ftp/bin:$PATH"
+# The tests get a home of their own (~/SNAP, scheduled tasks); they find the stand-ins' files here.
+export SNAP_STUBS="$HOME/.snap-stubs" HOME=$(mktemp -d)
 set +e
 xvfb-run -a mono "$runner" "$here/tests/bin/Debug/net48/Snap.Tests.dll" -parallel none | tee /tmp/snap-tests.log
 rc=${PIPESTATUS[0]}

@@ -3,7 +3,7 @@
 ''' in ~/.snap-stubs) and the local FTP server that stubs/ftp/start.sh starts.
 ''' </summary>
 Public Class PrintFtpTests
-    Private Shared ReadOnly StubDir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".snap-stubs")
+    Private Shared ReadOnly StubDir As String = Environment.GetEnvironmentVariable("SNAP_STUBS")
     Private ReadOnly _tag As String = "T" & Guid.NewGuid().ToString("N").Substring(0, 8)
 
     <Fact>

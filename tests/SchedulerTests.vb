@@ -1,23 +1,16 @@
 ''' <summary>
 ''' Schedules as the Scheduler tab makes them, through Scheduler and the task scheduler stand-in,
-''' which keeps them in ~/SNAP of a home folder of this test's own.
+''' which keeps them in ~/SNAP (the tests' own home, see run-tests.sh).
 ''' </summary>
 Public Class SchedulerTests
-    Implements IDisposable
-
-    Private ReadOnly _home As String = Environment.GetEnvironmentVariable("HOME")
     Private ReadOnly _sched As New Snap.Scheduler()
     Private ReadOnly _cmd As New Snap.Command("Snap.exe /export parts PartName out.csv ""#"" True 100")
 
     Public Sub New()
-        Dim home = Path.Combine(Path.GetTempPath(), "snapsched-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(home)
-        Environment.SetEnvironmentVariable("HOME", home)
-        Snap.Main.BatchDirectory = home & "/"
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.SetEnvironmentVariable("HOME", _home)
+        Dim snapDir = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "SNAP")
+        Directory.CreateDirectory(snapDir)
+        System.IO.File.Delete(Path.Combine(snapDir, "ScheduledTasks.xml"))
+        Snap.Main.BatchDirectory = snapDir & "/"
     End Sub
 
     Private Shared Function Weekly(hour As Integer) As Trigger
