@@ -153,6 +153,19 @@ End Class
 ''' <summary>A standard TabControl; the forms add and remove its pages.</summary>
 Public Class Ambiance_TabControl
     Inherits TabControl
+
+    ''' <summary>
+    ''' Mono leaves the page that takes over hidden when the selected page is removed; selecting it
+    ''' again shows it.
+    ''' </summary>
+    Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)
+        MyBase.OnControlRemoved(e)
+        If IsHandleCreated Then BeginInvoke(New MethodInvoker(Sub()
+                                                                 Dim i As Integer = SelectedIndex
+                                                                 SelectedIndex = -1
+                                                                 SelectedIndex = i
+                                                             End Sub))
+    End Sub
 End Class
 
 Public Class Ambiance_Label
