@@ -1,5 +1,6 @@
 ''' <summary>
-''' The console start: usage text and the argument errors, read from what Snap.exe prints.
+''' The start: the window without arguments; the usage text and the argument errors, read from
+''' what Snap.exe prints.
 ''' </summary>
 Public Class ConsoleTests
     <Fact>
@@ -8,6 +9,15 @@ Public Class ConsoleTests
         Assert.Contains("Snap [<action> | <test action>]  [<connection options>]", p.StdOut)
         Assert.Contains("/quota        Show import/export quota.", p.StdOut)
         Assert.Contains("[drive:][path][filename]", p.StdOut)
+    End Sub
+
+    <Fact>
+    Public Sub WithoutArgumentsTheWindowOpens()
+        Using p = New SnapProcess().Start(False)
+            Assert.False(p.WaitForExit(8000))
+            p.Kill()
+            Assert.DoesNotContain("Exception", p.StandardError.ReadToEnd() & p.StandardOutput.ReadToEnd())
+        End Using
     End Sub
 
     <Fact>

@@ -30,6 +30,18 @@ Public Class SnapProcess
     ''' Runs with the given arguments; withLogin adds the stand-in service's host and credentials.
     ''' </summary>
     Public Function Run(withLogin As Boolean, ParamArray args() As String) As SnapProcess
+        Using p = Start(withLogin, args)
+            p.StandardInput.Close()
+            Dim errTask = p.StandardError.ReadToEndAsync()
+            StdOut = p.StandardOutput.ReadToEnd()
+            StdErr = errTask.Result
+            p.WaitForExit()
+            ExitCode = p.ExitCode
+        End Using
+        Return Me
+    End Function
+
+    Public Function Start(withLogin As Boolean, ParamArray args() As String) As Process
         ' The login goes first: after a job's optional values, the next argument is read as one.
         Dim all As New List(Of String)
         If withLogin Then all.AddRange({"/host", Host, "/username", User, "/password", Password})
@@ -43,15 +55,7 @@ Public Class SnapProcess
         psi.WorkingDirectory = Home
         psi.EnvironmentVariables("HOME") = Home
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using p = Process.Start(psi)
-            p.StandardInput.Close()
-            Dim errTask = p.StandardError.ReadToEndAsync()
-            StdOut = p.StandardOutput.ReadToEnd()
-            StdErr = errTask.Result
-            p.WaitForExit()
-            ExitCode = p.ExitCode
-        End Using
-        Return Me
+        Return Process.Start(psi)
     End Function
 
     Public Function WriteFile(name As String, ParamArray lines() As String) As String
