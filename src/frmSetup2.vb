@@ -422,6 +422,8 @@ Public Class frmSetup2
         If lvMJ.SelectedItems.Count >= 1 Then
             Dim ind As Integer = lvMJ.SelectedItems(0).Index
             If MsgBox("Are you sure you wish to delete this master job?" + Chr(13) + Chr(10) + "This will delete any scheduled tasks for it.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                sched = New Scheduler
+                sched.DeleteTask(sched.GetTaskHash(MasterJob.GetJob(ind)), 1, True)
                 MasterJob.RemoveJobAt(ind)
                 LoadMasterJobs()
                 LoadTasks()
