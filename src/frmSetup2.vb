@@ -536,7 +536,8 @@ Public Class frmSetup2
     ''' </summary>
     Private Sub worker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles worker.RunWorkerCompleted
         progress.Dispose()
-        GetErrorDestination()
+        ' The result box of the tab the job was run from: the Jobs or the Job Groups tab.
+        Dim txtResult As Control = GetErrorDestination()
         TabControl1.Enabled = True
         If txtResult.Text = "" Then
             txtResult.Text = "Job succeeded."
