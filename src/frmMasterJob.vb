@@ -83,9 +83,10 @@ Public Class frmMasterJob
             Next
             'If the column hasn't been used yet then add it to the selected columns.
             If Not found Then
-                ' A ListViewItem cannot belong to two lists, so a clone carrying the same Tag is
-                ' added.
-                Dim newItem As ListViewItem = lvi.Clone
+                ' A ListViewItem cannot belong to two lists, so a new item carrying the same Tag is
+                ' added (Mono draws a clone's sub-items on the original's row).
+                Dim newItem As New ListViewItem(New String() {cm.Direction.ToString, cm.DataType, cm.Columns, cm.FileName})
+                newItem.Tag = cm
                 lvAdded.Items.Add(newItem)
             End If
         End If
