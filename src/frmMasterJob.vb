@@ -75,8 +75,9 @@ Public Class frmMasterJob
 
             'Checking to see if the column has already been used
             For Each x As ListViewItem In lvAdded.Items
-                ' A job can be added only once; matching uses Command.Equals.
-                If x.Tag.Equals(cm) Then
+                ' A job can be added only once; matching compares the command text, since an edited
+                ' group's rows hold Commands rebuilt from its stored strings.
+                If x.Tag.ToString = cm.ToString Then
                     found = True
                     Exit For
                 End If
