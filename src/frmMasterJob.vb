@@ -75,17 +75,19 @@ Public Class frmMasterJob
 
             'Checking to see if the column has already been used
             For Each x As ListViewItem In lvAdded.Items
-                ' A job can be added only once; matching uses Command.Equals.
-                If x.Tag.Equals(cm) Then
+                ' A job can be added only once; matching compares the command text, since an edited
+                ' group's rows hold Commands rebuilt from its stored strings.
+                If x.Tag.ToString = cm.ToString Then
                     found = True
                     Exit For
                 End If
             Next
             'If the column hasn't been used yet then add it to the selected columns.
             If Not found Then
-                ' A ListViewItem cannot belong to two lists, so a clone carrying the same Tag is
-                ' added.
-                Dim newItem As ListViewItem = lvi.Clone
+                ' A ListViewItem cannot belong to two lists, so a new item carrying the same Tag is
+                ' added (Mono draws a clone's sub-items on the original's row).
+                Dim newItem As New ListViewItem(New String() {cm.Direction.ToString, cm.DataType, cm.Columns, cm.FileName})
+                newItem.Tag = cm
                 lvAdded.Items.Add(newItem)
             End If
         End If

@@ -422,6 +422,8 @@ Public Class frmSetup2
         If lvMJ.SelectedItems.Count >= 1 Then
             Dim ind As Integer = lvMJ.SelectedItems(0).Index
             If MsgBox("Are you sure you wish to delete this master job?" + Chr(13) + Chr(10) + "This will delete any scheduled tasks for it.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                sched = New Scheduler
+                sched.DeleteTask(sched.GetTaskHash(MasterJob.GetJob(ind)), 1, True)
                 MasterJob.RemoveJobAt(ind)
                 LoadMasterJobs()
                 LoadTasks()
@@ -534,7 +536,8 @@ Public Class frmSetup2
     ''' </summary>
     Private Sub worker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles worker.RunWorkerCompleted
         progress.Dispose()
-        GetErrorDestination()
+        ' The result box of the tab the job was run from: the Jobs or the Job Groups tab.
+        Dim txtResult As Control = GetErrorDestination()
         TabControl1.Enabled = True
         If txtResult.Text = "" Then
             txtResult.Text = "Job succeeded."
