@@ -166,6 +166,19 @@ Public Class Ambiance_TabControl
                                                                  SelectedIndex = i
                                                              End Sub))
     End Sub
+
+    ''' <summary>
+    ''' Likewise when a page is inserted before the selected one: Mono marks the new page at that
+    ''' index as selected but keeps showing the old one.
+    ''' </summary>
+    Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
+        MyBase.OnControlAdded(e)
+        If IsHandleCreated Then BeginInvoke(New MethodInvoker(Sub()
+                                                                 Dim i As Integer = SelectedIndex
+                                                                 SelectedIndex = -1
+                                                                 SelectedIndex = i
+                                                             End Sub))
+    End Sub
 End Class
 
 Public Class Ambiance_Label
