@@ -204,6 +204,7 @@ Public Class frmJob2
 
         cmbDataType.Text = cmd.DataType
         btnNext2_Click(Nothing, Nothing)
+        lstUsed.Items.Clear()
         For Each colName In template.columns.Split(New Char() {","c})
             If colName.EndsWith(",") Then colName = colName.Substring(0, colName.Length - 2)
             lstUsed.Items.Add(colName)
