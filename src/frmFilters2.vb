@@ -89,6 +89,8 @@ Public Class frmFilters2
             Dim op As String = CStr(row.Cells(colWhereOperator.Index).Value)
             Dim value As String = CStr(row.Cells(colWhereValue.Index).Value)
             Dim value2 As String = CStr(row.Cells(colWhereValue2.Index).Value)
+            ' Mono keeps a row the user only clicked into; .NET drops it, so a blank row is skipped.
+            If col = "" AndAlso op = "" AndAlso value = "" AndAlso value2 = "" Then Continue For
             If col = "" OrElse op = "" OrElse value = "" OrElse (op = "between" AndAlso value2 = "") Then
                 MsgBox("Each where row needs a column, an operator and a value (two for between).", MsgBoxStyle.Exclamation)
                 Return
@@ -105,6 +107,7 @@ Public Class frmFilters2
             If row.IsNewRow Then Continue For
             Dim col As String = CStr(row.Cells(colOrderColumn.Index).Value)
             Dim dir As String = CStr(row.Cells(colOrderDir.Index).Value)
+            If col = "" AndAlso dir = "" Then Continue For
             If col = "" OrElse dir = "" Then
                 MsgBox("Each order by row needs a column and a direction.", MsgBoxStyle.Exclamation)
                 Return
