@@ -155,24 +155,20 @@ Public Class Ambiance_TabControl
     Inherits TabControl
 
     ''' <summary>
-    ''' Mono leaves the page that takes over hidden when the selected page is removed; selecting it
-    ''' again shows it.
+    ''' Mono leaves the page that takes over hidden when the selected page is removed, and keeps
+    ''' showing the old page when one is inserted before it; selecting it again shows it.
     ''' </summary>
     Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)
         MyBase.OnControlRemoved(e)
-        If IsHandleCreated Then BeginInvoke(New MethodInvoker(Sub()
-                                                                 Dim i As Integer = SelectedIndex
-                                                                 SelectedIndex = -1
-                                                                 SelectedIndex = i
-                                                             End Sub))
+        Reselect()
     End Sub
 
-    ''' <summary>
-    ''' Likewise when a page is inserted before the selected one: Mono marks the new page at that
-    ''' index as selected but keeps showing the old one.
-    ''' </summary>
     Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
         MyBase.OnControlAdded(e)
+        Reselect()
+    End Sub
+
+    Private Sub Reselect()
         If IsHandleCreated Then BeginInvoke(New MethodInvoker(Sub()
                                                                  Dim i As Integer = SelectedIndex
                                                                  SelectedIndex = -1
