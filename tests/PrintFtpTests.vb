@@ -9,8 +9,7 @@ Public Class PrintFtpTests
     <Fact>
     Public Sub PrintSendsOneLabelARowAndKeepsTheFailedRowForRetry()
         Dim snap As New SnapProcess()
-        snap.WriteFile("parts.csv", "PartName,Description,Cost", _tag & "-a,Bolt,3", _tag & "-b,Nut,7")
-        snap.Run(True, "/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True")
+        snap.ImportParts(_tag & "-a,Bolt,3", _tag & "-b,Nut,7")
         snap.WriteFile("print.csv", "PartName", _tag & "-a", _tag & "-missing", _tag & "-b")
         Dim p = snap.Run(True, "/print", "PartLabel", "PartName", "print.csv", "127.0.0.1:9100", "True")
         Assert.Contains("2 row(s) printed successfully, 1 row(s) failed.", p.StdErr)

@@ -19,8 +19,7 @@ Public Class ServiceJobTests
     Public Sub QuotaShowsTheTableAndCountsAnImport()
         Dim before = ImportedToday(New SnapProcess().Run(True, "/quota").StdOut)
         Dim snap As New SnapProcess()
-        snap.WriteFile("parts.csv", "PartName,Description,Cost", _tag & "-q,quota,1")
-        snap.Run(True, "/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True")
+        snap.ImportParts(_tag & "-q,quota,1")
         Assert.Equal(before + 1, ImportedToday(New SnapProcess().Run(True, "/quota").StdOut))
     End Sub
 
@@ -49,8 +48,7 @@ Public Class ServiceJobTests
     <Fact>
     Public Sub AnItemOfAMissingPartFailsAndIsKeptForRetry()
         Dim snap As New SnapProcess()
-        snap.WriteFile("parts.csv", "PartName,Description,Cost", _tag & "-p,Bolt,3")
-        snap.Run(True, "/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True")
+        snap.ImportParts(_tag & "-p,Bolt,3")
         snap.WriteFile("items.csv", "Bin,PartName,QTY", "A1," & _tag & "-p,5", "A2," & _tag & "-missing,1")
         Dim p = snap.Run(True, "/import", "items", "Bin,PartName,QTY", "items.csv", "#", "True")
         Assert.Contains("Row 3 failed to import correctly.", p.StdErr)
@@ -72,8 +70,7 @@ Public Class ServiceJobTests
     <Fact>
     Public Sub ExportWritesTheFilteredRowsInOrder()
         Dim snap As New SnapProcess()
-        snap.WriteFile("parts.csv", "PartName,Description,Cost", _tag & "-a,Bolt,3", _tag & "-b,Nut,7", _tag & "-c,Big washer,9")
-        snap.Run(True, "/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True")
+        snap.ImportParts(_tag & "-a,Bolt,3", _tag & "-b,Nut,7", _tag & "-c,Big washer,9")
         Dim filter = String.Format("PartName Cost^^^between >^^^{0}-a%%%{0}-z 5^^^PartName^^^DESC", _tag)
         snap.Run(True, "/export", "parts", "PartName,Cost", "out.csv", filter, "True")
         Assert.Equal({"""PartName"",""Cost""", _tag & "-c,9", _tag & "-b,7"},
@@ -95,8 +92,7 @@ Public Class ServiceJobTests
     <Fact>
     Public Sub DeleteRemovesTheRowsAndReportsAMissingKey()
         Dim snap As New SnapProcess()
-        snap.WriteFile("parts.csv", "PartName,Description,Cost", _tag & "-a,Bolt,3", _tag & "-b,Nut,7")
-        snap.Run(True, "/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True")
+        snap.ImportParts(_tag & "-a,Bolt,3", _tag & "-b,Nut,7")
         snap.WriteFile("del.csv", "PartName", _tag & "-a", _tag & "-none")
         Dim p = snap.Run(True, "/delete", "parts", "PartName", "del.csv", "#", "True")
         Assert.Contains("1 row(s) deleted successfully, 1 row(s) failed.", p.StdErr)

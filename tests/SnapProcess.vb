@@ -58,6 +58,14 @@ Public Class SnapProcess
         Return Process.Start(psi)
     End Function
 
+    ''' <summary>
+    ''' Imports the given "PartName,Description,Cost" rows into the service as a parts job.
+    ''' </summary>
+    Public Function ImportParts(ParamArray rows() As String) As SnapProcess
+        WriteFile("parts.csv", {"PartName,Description,Cost"}.Concat(rows).ToArray())
+        Return Run(True, "/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True")
+    End Function
+
     Public Function WriteFile(name As String, ParamArray lines() As String) As String
         Dim file = Path.Combine(Home, name)
         System.IO.File.WriteAllLines(file, lines)
