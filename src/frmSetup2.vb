@@ -106,7 +106,7 @@ Public Class frmSetup2
             alJobLines.Add(lvi)
             lvJobs.Items.Add(lvi)
         Next
-        If selIndex <> -1 AndAlso selIndex >= lvJobs.Items.Count - 1 Then
+        If selIndex <> -1 Then
             If selIndex < lvJobs.Items.Count - 1 Then
                 lvJobs.SelectedIndices.Add(selIndex)
             Else
