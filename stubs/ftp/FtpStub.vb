@@ -62,15 +62,27 @@ Module FtpStub
     ''' <summary>
     ''' Mono's Process.Start splits the caller's argument string as a shell does, which drops its
     ''' backslashes: "/root\SNAP\ftp.bin" arrives as "/rootSNAPftp.bin". This puts a "/" back
-    ''' after each leading part that names an existing folder.
+    ''' after leading parts that name existing folders, so that the whole names an existing file;
+    ''' the path is returned unchanged when no such file is found.
     ''' </summary>
     Function RestoreSlashes(path As String) As String
-        Dim restored As String = ""
-        For Each c As Char In path
-            If restored.Length > 1 AndAlso Not restored.EndsWith("/") AndAlso c <> "/"c AndAlso Directory.Exists(restored) Then restored &= "/"
-            restored &= c
+        Return If(RestoreSlashes("", path), path)
+    End Function
+
+    ''' <summary>
+    ''' Tries each existing folder that restored and a start of rest name, shortest first, and goes
+    ''' on with a longer one when a shorter leads to no file ("/tmp/ab" beside "/tmp/ab-home").
+    ''' </summary>
+    Private Function RestoreSlashes(restored As String, rest As String) As String
+        If File.Exists(restored & rest) Then Return restored & rest
+        For i As Integer = 1 To rest.Length - 1
+            Dim folder As String = restored & rest.Substring(0, i)
+            If folder.Length > 1 AndAlso Not folder.EndsWith("/") AndAlso rest(i) <> "/"c AndAlso Directory.Exists(folder) Then
+                Dim found As String = RestoreSlashes(folder & "/", rest.Substring(i))
+                If found IsNot Nothing Then Return found
+            End If
         Next
-        Return restored
+        Return Nothing
     End Function
 
 End Module
