@@ -3,8 +3,11 @@
 ''' the rows back into the command.
 ''' </summary>
 Public Class FiltersFormTests
-    Private Shared Sub Click(form As Snap.frmFilters2, handler As String, e As EventArgs)
-        GetType(Snap.frmFilters2).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, e})
+    ''' <summary>
+    ''' Runs a form's private click handler as a click on its control does.
+    ''' </summary>
+    Friend Shared Sub Click(form As Form, handler As String, e As EventArgs)
+        form.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, e})
     End Sub
 
     <Fact>

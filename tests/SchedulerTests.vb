@@ -68,4 +68,32 @@ Public Class SchedulerTests
         Assert.Same(group, task.cmd)
         Assert.Equal("Nightly.bat", task.Task.Definition.Actions(0).ToString())
     End Sub
+
+    <Fact>
+    Public Sub TheDialogSchedulesOneTriggerARunTimeOfTheRepetition()
+        Using form As New Snap.frmScheduler2(New ArrayList From {_cmd})
+            form.Show()
+            form.lvJobs.Items(0).Selected = True
+            form.rbWeekly.Checked = True
+            form.chkMon.Checked = True
+            form.chkWed.Checked = True
+            form.chkRepitition.Checked = True
+            form.rbMinutes.Checked = True
+            form.numInterval.Value = 30
+            form.dtpRepStart.Value = Date.Today.AddHours(9)
+            form.dtpRepEnd.Value = Date.Today.AddHours(17)
+            form.txtName.Text = "Half-hourly"
+            form.txtDesc.Text = "export every half hour"
+            FiltersFormTests.Click(form, "btnDone_Click", EventArgs.Empty)
+        End Using
+        Dim task = Assert.Single(_sched.GetAllTasks())
+        Assert.Equal(_cmd.ToString(), task.cmd.ToString())
+        Dim trigs = task.Task.Definition.Triggers
+        Assert.Equal(17, trigs.Count)
+        Assert.Equal("At 9:30 AM every Monday, Wednesday of every week", trigs(1).ToString())
+        Assert.Equal("At 5:00 PM every Monday, Wednesday of every week", trigs(16).ToString())
+        Assert.Equal(TimeSpan.FromMinutes(30), task.repTimeInterval)
+        Assert.Equal(Date.Today.AddHours(9), task.repStartTime)
+        Assert.Equal(Date.Today.AddHours(17), task.repEndTime)
+    End Sub
 End Class
