@@ -403,8 +403,12 @@ Public Class Command
         Dim currArg As String = ""
         For i As Integer = 0 To Len(cmd) - 1
             ' A quote followed by another quote is kept as a literal character. Only the last
-            ' quote of such a run toggles quoting, and toggling quotes are not kept.
-            If cmd(i) = """" AndAlso (i >= Len(cmd) - 1 OrElse cmd(i + 1) <> """") Then
+            ' quote of such a run toggles quoting, and toggling quotes are not kept. A pair of
+            ' quotes standing alone, as ToString writes an empty value, is an empty argument.
+            If cmd(i) = """" AndAlso currArg = "" AndAlso Not inString AndAlso i < Len(cmd) - 1 AndAlso cmd(i + 1) = """" AndAlso (i + 2 >= Len(cmd) OrElse cmd(i + 2) = " ") Then
+                args.Add("")
+                i += 1
+            ElseIf cmd(i) = """" AndAlso (i >= Len(cmd) - 1 OrElse cmd(i + 1) <> """") Then
                 inString = Not inString
             ElseIf cmd(i) = " " AndAlso Not inString Then
                 If currArg = "" Then

@@ -166,6 +166,8 @@ Class Connector
             Dim retryRows As New ArrayList
             Dim changesCommitted As Integer = 0
             Dim limitReached As Boolean = False
+            ' The result that ended the run at the limit, reported after the keys are written.
+            Dim limitResult As SCOUT_Dump.ImportResult = Nothing
             Dim loopCount As Integer = 0
 
             While row < changes.Length()
@@ -224,8 +226,8 @@ Class Connector
                 End If
 
                 ' Stopping short of the last row of the batch is treated like the daily limit. The
-                ' run ends here, failures are reported now, and the final summary is skipped
-                ' through limitReached.
+                ' run ends here, failures are reported now, the rows of this batch are counted, and
+                ' the final summary is replaced by the limit's error once the keys are saved.
                 If (result._dailyImportLimitReached OrElse result._lastRowProcessed < loopCount - 1) Then
                     limitReached = True
 
@@ -233,9 +235,8 @@ Class Connector
                         SetProblem(String.Format("Row {0} failed to delete correctly. ", fr._rowNumber + 1), fr._messages)
                     Next
 
-                    If (result._errors AndAlso result._generalMessages.Length > 0) Then
-                        SetError(String.Format("{0} row(s) deleted successfully, {1} row(s) failed and {2} row(s) were not processed.", changesCommitted + result._rowsImported, failedRows.Count, changes.Length() - (row + Math.Max(result._lastRowProcessed, 0))), Errors.ImportError, result._generalMessages)
-                    End If
+                    changesCommitted += result._rowsImported
+                    If (result._errors AndAlso result._generalMessages.Length > 0) Then limitResult = result
                     Exit While
                 End If
                 changesCommitted += result._rowsImported
@@ -266,8 +267,10 @@ Class Connector
                 retryWriter.Close()
             End If
 
-            'If the daily import limit was hit, full error handling was done in the while loop above
-            If (Not limitReached AndAlso failedRows IsNot Nothing AndAlso failedRows.Count > 0) Then
+            'If the daily import limit was hit, the failed rows were reported in the while loop above
+            If (limitResult IsNot Nothing) Then
+                SetError(String.Format("{0} row(s) deleted successfully, {1} row(s) failed and {2} row(s) were not processed.", changesCommitted, failedRows.Count, changes.Length() - (row + limitResult._lastRowProcessed + 1)), Errors.ImportError, limitResult._generalMessages)
+            ElseIf (Not limitReached AndAlso failedRows IsNot Nothing AndAlso failedRows.Count > 0) Then
                 For Each fr As SCOUT_Dump.FailedRow In failedRows
                     SetProblem(String.Format("Row {0} failed to delete correctly. ", fr._rowNumber + 1), _
                                 fr._messages)
@@ -283,6 +286,8 @@ Class Connector
             ' This SOAP message appears when the web service does not know the called operation.
             If ex.Message.ToLower().IndexOf("server did not recognize the value of http header soapaction") <> -1 Then
                 MsgBox("Please contact topShelf support for a web update to version 2.44 for this application.")
+            Else
+                SetError("General Delete Failure" & vbCrLf & ex.ToString(), Errors.ImportError)
             End If
         Catch ex As Exception
             SetError("General Delete Failure" & vbCrLf & ex.ToString(), Errors.ImportError)
@@ -372,7 +377,8 @@ Class Connector
                                 ' label text.
                                 lastchange = oNote.DocumentTemplate(oWS.DocumentID(GetLabelValue(row, cols, "DocNumber")), oWS.getMessageTemplateID("PickLabel"))(1)
                             Case Else
-                                MsgBox("This label type not supported")
+                                ' The row fails like one that cannot be rendered.
+                                Throw New Exception("This label type not supported")
                         End Select
 
                         labels.Add(lastchange)
@@ -540,6 +546,8 @@ Class Connector
             Dim retryRows As New ArrayList
             Dim changesCommitted As Integer = 0
             Dim limitReached As Boolean = False
+            ' The result that ended the run at the limit, reported after the keys are written.
+            Dim limitResult As SCOUT_Dump.ImportResult = Nothing
             Dim loopCount As Integer = 0
 
             While row < changes.Length()
@@ -596,9 +604,8 @@ Class Connector
                         SetProblem(String.Format("Row {0} failed to import correctly. ", fr._rowNumber + 1), fr._messages)
                     Next
 
-                    If (result._errors AndAlso result._generalMessages.Length > 0) Then
-                        SetError(String.Format("{0} row(s) imported successfully, {1} row(s) failed and {2} row(s) were not processed.", changesCommitted + result._rowsImported, failedRows.Count, changes.Length() - (row + Math.Max(result._lastRowProcessed, 0))), Errors.ImportError, result._generalMessages)
-                    End If
+                    changesCommitted += result._rowsImported
+                    If (result._errors AndAlso result._generalMessages.Length > 0) Then limitResult = result
                     Exit While
                 End If
                 changesCommitted += result._rowsImported
@@ -622,8 +629,10 @@ Class Connector
                 retryWriter.Close()
             End If
 
-            'If the daily import limit was hit, full error handling was done in the while loop above
-            If (Not limitReached AndAlso failedRows IsNot Nothing AndAlso failedRows.Count > 0) Then
+            'If the daily import limit was hit, the failed rows were reported in the while loop above
+            If (limitResult IsNot Nothing) Then
+                SetError(String.Format("{0} row(s) imported successfully, {1} row(s) failed and {2} row(s) were not processed.", changesCommitted, failedRows.Count, changes.Length() - (row + limitResult._lastRowProcessed + 1)), Errors.ImportError, limitResult._generalMessages)
+            ElseIf (Not limitReached AndAlso failedRows IsNot Nothing AndAlso failedRows.Count > 0) Then
                 For Each fr As SCOUT_Dump.FailedRow In failedRows
                     SetProblem(String.Format("Row {0} failed to import correctly. ", fr._rowNumber + 1), _
                                 fr._messages)
@@ -638,6 +647,8 @@ Class Connector
         Catch ex As SoapException
             If ex.Message.ToLower().IndexOf("server did not recognize the value of http header soapaction") <> -1 Then
                 MsgBox("Please contact topShelf support for a web update to version 2.44 for this application.")
+            Else
+                SetError("General Import Failure" & vbCrLf & ex.ToString(), Errors.ImportError)
             End If
         Catch ex As Exception
             SetError("General Import Failure" & vbCrLf & ex.ToString(), Errors.ImportError)
@@ -662,6 +673,10 @@ Class Connector
         Dim pbuffer As String()
 
         Dim oFilestream As FileStream = CheckFilename(_filename, Direction.Import)
+        ' CheckFilename has already reported the reason when it returns Nothing.
+        If (oFilestream Is Nothing) Then
+            Return
+        End If
 
         Dim oStreamReader As New StreamReader(oFilestream)
         pbuffer = oStreamReader.ReadToEnd().Split(New String() {vbCrLf}, StringSplitOptions.None)

@@ -22,6 +22,11 @@ Class FindChanges
     If keyIndex Is Nothing Then
       Return Nothing
     End If
+    ' The named data types' key columns must be in the column list too, as the required ones are.
+    If Array.IndexOf(keyIndex, -1) <> -1 Then
+      SetError("Missing key column of '" & cmd.DataType & "'", Errors.ImportError, Nothing)
+      Return Nothing
+    End If
 
     Dim sw2 As Stopwatch = New Stopwatch
     Dim reader As StreamReader
@@ -67,16 +72,20 @@ Class FindChanges
     For Each line In importData
       If Not worker Is Nothing Then
         Dim percentDone As Decimal = (lineNumber / importData.Length)
-        worker.ReportProgress(CInt(Fix(percentDone)), String.Format("Finding Changes... {0}/{1}", lineNumber, importData.Length))
+        worker.ReportProgress(CInt(Fix(percentDone * 100)), String.Format("Finding Changes... {0}/{1}", lineNumber, importData.Length))
       End If
       Dim dataString As New Text.StringBuilder, dataStringKey As New Text.StringBuilder
       For Each item In line
         dataString.Append(item & ","c)
       Next
-      ' Drops the trailing comma. Example: fields A and "b c" give "A,b c".
-      dataString.Remove(dataString.Length - 1, 1)
+      ' Drops the trailing comma. Example: fields A and "b c" give "A,b c". A row that the parser
+      ' gave back with no fields (a quote inside an unquoted field) has none, nor any key, and is
+      ' sent as it is for the service to refuse.
+      If dataString.Length > 0 Then
+        dataString.Remove(dataString.Length - 1, 1)
+      End If
 
-      If keyIndex.Length > 0 Then
+      If keyIndex.Length > 0 AndAlso line.Length > 0 Then
         For Each item In keyIndex
           dataStringKey.Append(line(item).TrimEnd(" "c) & ","c)
         Next
@@ -410,6 +419,9 @@ GetOut:
           CompleteString = lines(curLine)
           lngStrLen = CompleteString.Length
         Else
+          ' The file ends inside the quoted field: it keeps what was read, without the line break
+          ' that state 9 added.
+          alParsedCSV.Add(strElem.ToString(0, strElem.Length - vbNewLine.Length))
           Exit While
         End If
       End If

@@ -45,8 +45,10 @@ Public Class Output
         ' last junction is trimmed and a corner is appended.
         sb.Append(vbCrLf)
 
+        ' Header and data lines get their bar as the Unicode character already, so that the
+        ' mapping below leaves their cell text as it is.
         'Field headers
-        sb.Append(Chr(&HB3) & String.Format(fmString, fields.ToArray))
+        sb.Append(ChrW(9474) & String.Format(fmString.Replace(Chr(&HB3), ChrW(9474)), fields.ToArray))
         sb.Append(vbCrLf)
 
         'Header separator
@@ -59,7 +61,7 @@ Public Class Output
             For Each col As DataColumn In dt.Columns
                 rowVals.Add(row.Item(col.Ordinal).ToString)
             Next
-            sb.Append(Chr(&HB3) & String.Format(fmString, rowVals.ToArray))
+            sb.Append(ChrW(9474) & String.Format(fmString.Replace(Chr(&HB3), ChrW(9474)), rowVals.ToArray))
             sb.Append(vbCrLf)
         Next
 
@@ -77,15 +79,19 @@ Public Class Output
         'Map the ascii box drawing chars (&HB0 to &HDF) onto their unicode counterparts
         Dim boxChars() As Short = {9617, 9618, 9619, 9474, 9508, 9569, 9570, 9558, 9557, 9571, 9553, 9559, 9565, 9564, 9563, 9488, 9492, 9524, 9516, 9500, 9472, 9532, 9566, 9567, 9562, 9556, 9577, 9574, 9568, 9552, 9580, 9575, 9576, 9572, 9573, 9561, 9560, 9554, 9555, 9579, 9578, 9496, 9484, 9608, 9604, 9612, 9616, 9600}
 
+        ' Only the border lines are mapped: a line that starts with the Unicode bar is a header or
+        ' data line.
+        Dim dataLine As Boolean = False
         For Each c As Char In table
+            If c = ChrW(9474) Then dataLine = True
+            If c = ControlChars.Lf Then dataLine = False
             ' Encoding.Unicode is UTF-16LE, so bytes(0) is the low byte of the character. This
             ' relies on Chr having produced a character whose low byte equals the code it was
             ' given, which depends on the current ANSI code page.
             Dim bytes() As Byte = System.Text.Encoding.Unicode.GetBytes(CStr(c))
-            ' Only the low byte is tested, so any character whose low byte is in &HB0–&HDF is
-            ' replaced, cell text included. For example, &HB3 (179) maps to index 3, which is
-            ' 9474.
-            If bytes(0) > 175 AndAlso bytes(0) < 224 Then
+            ' Only the low byte is tested, so any border character whose low byte is in
+            ' &HB0–&HDF is replaced. For example, &HB3 (179) maps to index 3, which is 9474.
+            If Not dataLine AndAlso bytes(0) > 175 AndAlso bytes(0) < 224 Then
                 c = ChrW(boxChars(bytes(0) - 176))
             End If
             sb.Append(c)

@@ -47,31 +47,36 @@ Public Class PrintQueue
     End Sub
 
     Private Sub _timer_Elapsed(ByVal sender As Object, ByVal e As EventArgs)
-        If _worker IsNot Nothing AndAlso _worker.CancellationPending = True Then
-            SetError("Job cancelled", Errors.NothingToDo)
-            Me.Dispose()
-            Exit Sub
-        End If
-        ' When the last label threw, the queue is empty but not disposed: the queue ends here.
-        If _labelQueue.Count = 0 Then Dispose() : Exit Sub
+        ' Ticks come on thread-pool threads and overlap when a label takes longer than the
+        ' interval, so they take turns; a tick that waited past the end of the queue does nothing.
+        SyncLock _labelQueue
+            If disposedValue Then Exit Sub
+            If _worker IsNot Nothing AndAlso _worker.CancellationPending = True Then
+                SetError("Job cancelled", Errors.NothingToDo)
+                Me.Dispose()
+                Exit Sub
+            End If
+            ' When the last label threw, the queue is empty but not disposed: the queue ends here.
+            If _labelQueue.Count = 0 Then Dispose() : Exit Sub
 
-        Dim j As String = _labelQueue.Dequeue
+            Dim j As String = _labelQueue.Dequeue
 
-        ' The label is already dequeued. An exception here is swallowed by
-        ' System.Timers.Timer, and ticking continues.
-        _printer.PrintLabel(j)
-        If _worker IsNot Nothing Then
-            ' _initialCount is above zero here because the timer only runs when the queue had
-            ' items. For example, 10 labels after the 3rd gives 3/10, which reports 30.
-            Dim iNowCnt As Integer = (_initialCount - _labelQueue.Count)
+            ' The label is already dequeued. An exception here is swallowed by
+            ' System.Timers.Timer, and ticking continues.
+            _printer.PrintLabel(j)
+            If _worker IsNot Nothing Then
+                ' _initialCount is above zero here because the timer only runs when the queue had
+                ' items. For example, 10 labels after the 3rd gives 3/10, which reports 30.
+                Dim iNowCnt As Integer = (_initialCount - _labelQueue.Count)
 
-            Dim x As Decimal = iNowCnt / _initialCount
+                Dim x As Decimal = iNowCnt / _initialCount
 
-            _worker.ReportProgress(Math.Truncate(x * 100), String.Format("Sending to printer... {0}/{1}", iNowCnt, _initialCount))
-        End If
+                _worker.ReportProgress(Math.Truncate(x * 100), String.Format("Sending to printer... {0}/{1}", iNowCnt, _initialCount))
+            End If
 
-        ' Disposing after the last label stops the timer.
-        If _labelQueue.Count = 0 Then Dispose()
+            ' Disposing after the last label stops the timer.
+            If _labelQueue.Count = 0 Then Dispose()
+        End SyncLock
     End Sub
 
 #Region "IDisposable Support"

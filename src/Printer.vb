@@ -33,10 +33,11 @@ Public Class Printer
 
     Public Function PrintLabel(ByVal strLabelCommand As String) As Boolean
         Dim bReturn As Boolean
+        Dim sock As Socket = Nothing
 
         Try
             'Construct a socket and connect to the printer 
-            Dim sock As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
+            sock = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
 
             Dim strIP As String = PORT_PRINT_ADDRESS
             Dim strPortNum As String = "9100"
@@ -52,9 +53,8 @@ Public Class Printer
                 End If
             End If
 
-            ' The port is an Int16, so values above 32767 throw OverflowException and end up
-            ' in the Catch.
-            Dim iPort As Int16 = Convert.ToInt16(strPortNum, 10)
+            ' A port outside 0 to 65535 makes IPEndPoint throw, which ends up in the Catch.
+            Dim iPort As Integer = Convert.ToInt32(strPortNum, 10)
             ' IPAddress.Parse accepts address literals only, not host names.
             Dim printerAddress As IPAddress = IPAddress.Parse(strIP)
             Dim remoteEndpoint As New IPEndPoint(printerAddress, iPort)
@@ -71,6 +71,8 @@ Public Class Printer
 
             bReturn = True
         Catch ex As Exception
+            ' A socket left open by a failed connect, parse or send is closed.
+            If sock IsNot Nothing Then sock.Close()
             ' When the flag is set, any failure is rethrown with Err.Number and
             ' Err.Description in the message. Otherwise False is returned.
             If bDisplayErrorOnPrintFail = True Then

@@ -130,10 +130,11 @@ Public Class Settings
             Dim filePath As String = Main.SettingsDirectory
 
 
-            Dim stream As New FileStream(filePath & "\settings.dat", FileMode.Open, FileAccess.Read, FileShare.None)
-            Dim s As Settings = DirectCast(formatter.Deserialize(stream), Settings)
-            stream.Close()
-            Return s
+            ' Using closes the file when Deserialize throws too, so a later Save can open it.
+            Using stream As New FileStream(filePath & "\settings.dat", FileMode.Open, FileAccess.Read, FileShare.None)
+                Dim s As Settings = DirectCast(formatter.Deserialize(stream), Settings)
+                Return s
+            End Using
 
         Catch ex As Exception
             Return New Settings

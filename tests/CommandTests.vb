@@ -8,6 +8,7 @@ Public Class CommandTests
     <InlineData("Snap.exe /export parts PartName,Cost out.csv ""PartName^^^ASC"" False 100")>
     <InlineData("Snap.exe /import items Bin,PartName,QTY ""my items.csv"" ""#"" True 50")>
     <InlineData("Snap.exe /print PartLabel PartName parts.csv ""127.0.0.1:9100"" True 100")>
+    <InlineData("Snap.exe /print PartLabel PartName parts.csv """" True 100")>
     Public Sub ToStringParsesBackToTheSameLine(line As String)
         Assert.Equal(line, New Snap.Command(line).ToString())
     End Sub

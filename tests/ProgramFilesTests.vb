@@ -4,7 +4,7 @@
 ''' a folder of its own.
 ''' </summary>
 Public Class ProgramFilesTests
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "snapfiles-" & Guid.NewGuid().ToString("N")) & "/"
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "snap files-" & Guid.NewGuid().ToString("N")) & "/"
 
     Public Sub New()
         Directory.CreateDirectory(_dir)
@@ -15,6 +15,8 @@ Public Class ProgramFilesTests
 
     <Fact>
     Public Sub SettingsKeepThePasswordProtected()
+        System.IO.File.WriteAllText(_dir & "settings.dat", "not settings")
+        Assert.Null(Snap.Settings.Load().Username)
         Dim s As New Snap.Settings()
         s.Username = "u"
         s.Website = "localhost"

@@ -23,6 +23,16 @@ Public Class ServiceJobTests
         Assert.Equal(before + 1, ImportedToday(New SnapProcess().Run(True, "/quota").StdOut))
     End Sub
 
+    <Fact>
+    Public Sub TheToolsTabsQuotaTableKeepsTheCellText()
+        Dim dt As New Data.DataTable()
+        dt.Columns.Add("Direction")
+        dt.Rows.Add("Ærø Café")
+        Dim table = Snap.Output.BuildTable(dt).Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Equal(ChrW(&H2502) & " " & "Ærø Café".PadRight(11) & ChrW(&H2502), table(3))
+        Assert.Equal(ChrW(&H2552), table(0)(0))
+    End Sub
+
     Private Function ImportedToday(table As String) As Integer
         Dim row = table.Split({vbLf}, StringSplitOptions.None).First(Function(l) l.Contains(" Import "))
         ' The first number of the Import row is what was imported today.
@@ -46,6 +56,15 @@ Public Class ServiceJobTests
     End Sub
 
     <Fact>
+    Public Sub ARowWithAQuoteInsideAFieldFailsAlone()
+        Dim snap As New SnapProcess()
+        snap.WriteFile("parts.csv", "PartName,Description,Cost", _tag & "-a,Bolt,3", _tag & "-b,5"" washer,7", _tag & "-c,Nut,9")
+        Dim p = snap.Run(True, "/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True")
+        Assert.Contains("Row 3 failed to import correctly.", p.StdErr)
+        Assert.Contains("2 row(s) imported successfully, 1 row(s) failed.", p.StdErr)
+    End Sub
+
+    <Fact>
     Public Sub AnItemOfAMissingPartFailsAndIsKeptForRetry()
         Dim snap As New SnapProcess()
         snap.ImportParts(_tag & "-p,Bolt,3")
@@ -62,6 +81,7 @@ Public Class ServiceJobTests
         Dim snap As New SnapProcess()
         snap.WriteFile("docs.csv", "Customer,Status", "ACME,open")
         Assert.Contains("Missing Column 'DocNumber'", snap.Run(True, "/import", "documents", "Customer,Status", "docs.csv", "#", "True").StdErr)
+        Assert.Contains("Missing key column of 'parts'", snap.Run(True, "/import", "parts", "Customer,Status", "docs.csv", "#", "True").StdErr)
         snap.WriteFile("docs.csv", "DocNumber,Customer", _tag & "-d1,ACME", _tag & "-d2,Initech")
         Assert.Contains("2 row(s) imported successfully.", snap.Run(True, "/import", "documents", "DocNumber,Customer", "docs.csv", "#", "True").StdErr)
         Assert.Contains(_tag.ToLower() & "-d2", System.IO.File.ReadAllText(Path.Combine(snap.SnapDir, "documents.keys")))
@@ -99,4 +119,65 @@ Public Class ServiceJobTests
         snap.Run(True, "/export", "parts", "PartName", "out.csv", "PartName^^^between^^^" & _tag & "-a%%%" & _tag & "-z", "False")
         Assert.Equal({_tag & "-b"}, System.IO.File.ReadAllLines(Path.Combine(snap.Home, "out.csv")))
     End Sub
+
+    <Fact>
+    Public Sub AtTheDailyLimitAnImportKeepsTheKeysOfTheRowsItSent()
+        Using service As New LimitedService(2)
+            Dim snap As New SnapProcess()
+            snap.WriteFile("parts.csv", "PartName,Description,Cost", _tag & "-a,Bolt,3", _tag & "-b,Nut,7", _tag & "-c,Washer,9")
+            Dim p = snap.Run(False, service.Login("/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True"))
+            Assert.Contains("2 row(s) imported successfully, 0 row(s) failed and 1 row(s) were not processed.", p.StdErr)
+            Assert.Equal(2, System.IO.File.ReadAllLines(Path.Combine(snap.SnapDir, "parts.keys")).Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AtTheDailyLimitADeleteKeepsTheKeysOfTheRowsItSent()
+        Using service As New LimitedService(3)
+            Dim snap As New SnapProcess()
+            snap.WriteFile("parts.csv", "PartName,Description,Cost", _tag & "-a,Bolt,3", _tag & "-b,Nut,7")
+            snap.Run(False, service.Login("/import", "parts", "PartName,Description,Cost", "parts.csv", "#", "True"))
+            snap = New SnapProcess()
+            snap.WriteFile("del.csv", "PartName", _tag & "-a", _tag & "-b")
+            Dim p = snap.Run(False, service.Login("/delete", "parts", "PartName", "del.csv", "#", "True"))
+            Assert.Contains("1 row(s) deleted successfully, 0 row(s) failed and 1 row(s) were not processed.", p.StdErr)
+            Assert.Equal(1, System.IO.File.ReadAllLines(Path.Combine(snap.SnapDir, "parts.keys")).Length)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A web service stand-in of its own on port 8443 with a small daily limit, so that reaching the
+    ''' limit leaves the shared one alone. It uses the shared one's certificate.
+    ''' </summary>
+    Private Class LimitedService
+        Implements IDisposable
+        Private ReadOnly _process As Process
+
+        Public Sub New(dailyLimit As Integer)
+            Dim stubs = Environment.GetEnvironmentVariable("SNAP_STUBS")
+            Dim dll = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/WebService/bin/Release/net10.0/WebService.dll")
+            Dim psi As New ProcessStartInfo("dotnet", String.Format("""{0}"" --Stub:HttpPort=8080 --Stub:HttpsPort=8443 --Stub:CertFile=""{1}/ws-cert.pem"" --Stub:KeyFile=""{1}/ws-key.pem"" --Stub:DailyImportLimit={2}", dll, stubs, dailyLimit))
+            psi.UseShellExecute = False
+            psi.RedirectStandardOutput = True
+            _process = Process.Start(psi)
+            For i = 1 To 100
+                Try
+                    Using client As New Net.Sockets.TcpClient("127.0.0.1", 8443)
+                    End Using
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(200)
+                End Try
+            Next
+        End Sub
+
+        Public Function Login(ParamArray args() As String) As String()
+            Return {"/host", SnapProcess.Host & ":8443", "/username", SnapProcess.User, "/password", SnapProcess.Password}.Concat(args).ToArray()
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _process.Kill()
+            _process.WaitForExit()
+        End Sub
+    End Class
 End Class
