@@ -28,6 +28,7 @@ Public Class MasterJob
     ''' </summary>
     Public Function ReplaceCommandAt(index As Integer, cmd As String) As Boolean
         Me._cmdList(index) = cmd
+        Return True
     End Function
 
     Public Function MakeBatchFile() As String
@@ -46,13 +47,14 @@ Public Class MasterJob
             sw.WriteLine("For /f ""tokens=2-4 delims=/ "" %%a in ('date /t') do (set mydate=%%c-%%a-%%b)")
             sw.WriteLine()
             ' The batch file runs its commands from the folder SNAP was started in when the file
-            ' was written.
-            sw.WriteLine("CD " & Directory.GetCurrentDirectory())
+            ' was written. /D changes the drive too.
+            sw.WriteLine("CD /D " & Directory.GetCurrentDirectory())
             sw.WriteLine()
             sw.WriteLine("@ECHO ON")
             For Each cmd In Me.GetAllCommands
-                ' 2>&1 sends errors to the same dated log as normal output.
-                sw.WriteLine(cmd & " > " & LogDirectory & "%mydate%.txt. 2>&1")
+                ' 2>&1 sends errors to the same dated log as normal output. Each command appends,
+                ' so the log keeps the output of all of them.
+                sw.WriteLine(cmd & " >> """ & LogDirectory & "%mydate%.txt."" 2>&1")
                 sw.WriteLine()
             Next
             ' Deletion lines come after every command, so files are removed only once all commands
@@ -61,9 +63,10 @@ Public Class MasterJob
                 For Each cmd In Me.GetAllCommands 'cmd contains each command
                     ' Each stored string is parsed again to get its file name and data type.
                     Dim newCmd As New Command(cmd)
-                    sw.WriteLine("del " & newCmd.FileName)
-                    sw.WriteLine("del " & AppDirectory & newCmd.DataType & ".keys")
-                    sw.WriteLine("del " & AppDirectory & newCmd.DataType & ".retry")
+                    ' Quoted, since a path may hold spaces.
+                    sw.WriteLine("del """ & newCmd.FileName & """")
+                    sw.WriteLine("del """ & AppDirectory & newCmd.DataType & ".keys""")
+                    sw.WriteLine("del """ & AppDirectory & newCmd.DataType & ".retry""")
                 Next
             End If
 
@@ -71,6 +74,7 @@ Public Class MasterJob
             sw.Close()
             Return Name & ".bat"
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             Return Nothing
         End Try
     End Function

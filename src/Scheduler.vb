@@ -163,6 +163,7 @@ Public Class Scheduler
 
             ' Add the task to this user's root folder in the Task Scheduler
             ts.RootFolder.RegisterTaskDefinition(jName, td)
+            ts.Dispose()
 
 
             ' if there are more triggers, recurse
@@ -239,6 +240,7 @@ Public Class Scheduler
 
             ' Add the task to this user's root folder in the Task Scheduler
             ts.RootFolder.RegisterTaskDefinition(jName, td)
+            ts.Dispose()
 
 
             ' if there are more triggers, recurse
@@ -303,15 +305,17 @@ Public Class Scheduler
 
             ' Now split the repDesc into its parts to extract each piece
             Dim reptestArray() As String = splitres(4).Split(" "c)
-            ' repDesc needs at least 8 space-separated tokens: an interval, a TimeTypes name, then
-            ' three tokens for the start and three for the end. Each group of three is rejoined
-            ' with spaces before parsing.
+            ' repDesc holds space-separated tokens: an interval, a TimeTypes name, then the start and
+            ' the end, each as many tokens as the culture writes a date and time in (three for
+            ' "date time designator", two without a designator). Each half is rejoined with spaces
+            ' before parsing.
             td.repTimeInterval = TimeSpan.Parse(reptestArray(0))
             ' The name must match a TimeTypes member exactly, since Enum.Parse here is
             ' case-sensitive.
             td.reptimeType = CType(CInt([Enum].Parse(GetType(TimeTypes), reptestArray(1))), TimeTypes)
-            td.repStartTime = DateTime.Parse(reptestArray(2) & " " & reptestArray(3) & " " & reptestArray(4))
-            td.repEndTime = DateTime.Parse(reptestArray(5) & " " & reptestArray(6) & " " & reptestArray(7))
+            Dim timeTokens As Integer = (reptestArray.Length - 2) \ 2
+            td.repStartTime = DateTime.Parse(String.Join(" ", reptestArray, 2, timeTokens))
+            td.repEndTime = DateTime.Parse(String.Join(" ", reptestArray, 2 + timeTokens, timeTokens))
         End If
 
         ' Return populated details object
@@ -340,6 +344,7 @@ Public Class Scheduler
         ' Passing False means a missing task is not an error, so deleting an absent part does
         ' nothing.
         ts.RootFolder.DeleteTask(_TaskPrefix & hash & "_" & part, False)
+        ts.Dispose()
 
         ' recurse if cascading to delete all parts
         If cascade AndAlso TaskExists(hash, part + 1) Then

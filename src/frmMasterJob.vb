@@ -134,19 +134,16 @@ Public Class frmMasterJob
         End If
 
 
-        'If we are editing something then remove the old job
-        'Otherwise check to see if the name already exists.
+        'Check to see if the name already exists, then if we are editing something remove the
+        'old job. The set being edited may keep its own name.
+        For Each job As MasterJob In MasterJob.GetAllJobs()
+            If job.Name = txtName.Text AndAlso MasterJob.GetAllJobs().IndexOf(job) <> edittingIndex Then
+                MsgBox("A job with that name already exists")
+                Return
+            End If
+        Next
         If edittingIndex > -1 Then
-            ' The old set is removed first, so the duplicate-name check is only needed for new
-            ' sets.
             MasterJob.RemoveJobAt(edittingIndex)
-        Else
-            For Each job As MasterJob In MasterJob.GetAllJobs()
-                If job.Name = txtName.Text Then
-                    MsgBox("A job with that name already exists")
-                    Return
-                End If
-            Next
         End If
 
 

@@ -179,7 +179,12 @@ Public Class frmSetup2
             UpdateList()
             SaveJobs()
             Dim frm2 As frmJob2 = New frmJob2(frm.cmd.ToString)
-            frm2.ShowDialog()
+            ' The second dialog edits the job just added, as Edit does.
+            If frm2.ShowDialog() = DialogResult.OK Then
+                alJobs.Item(alJobs.Count - 1) = frm2.cmd
+                SaveJobs()
+                UpdateList()
+            End If
         End If
     End Sub
 
@@ -260,6 +265,8 @@ Public Class frmSetup2
                 TabControl1.TabPages.Insert(0, tabMasterJobs)
                 TabControl1.TabPages.Insert(0, tabJobs)
                 LoadJobs()
+                LoadTasks()
+                LoadMasterJobs()
             End If
             MsgBox("Settings successfully saved")
         Catch ex As Exception
@@ -319,9 +326,8 @@ Public Class frmSetup2
                     lvi.SubItems.Add(task.Description)
                     Dim runsOn As String = task.Task.Definition.Triggers(0).ToString
                     If task.repTimeInterval.Ticks > 0 Then
-                        ' Parts 1 and 2 are the time and the AM/PM designator only when the
-                        ' current culture formats dates as "date time designator".
-                        Dim endTime() As String = task.repEndTime.ToString.Split(" ")
+                        ' The end time of day in the current culture, with or without a designator.
+                        Dim endTime As String = task.repEndTime.ToLongTimeString
                         Dim time As Integer
                         ' reptimeType 0 means minutes, anything else means hours. Assigning to
                         ' Integer rounds half to even, so 1.5 hours shows as 2 and 2.5 hours also
@@ -333,7 +339,7 @@ Public Class frmSetup2
                         End If
                         runsOn += ", repeating every " & time & " " & task.reptimeType.ToString.ToLower
                         If time > 1 Then runsOn += "s"
-                        runsOn += " until " & endTime(1) & " " & endTime(2)
+                        runsOn += " until " & endTime
                     End If
                     lvi.SubItems.Add(runsOn)
                     ' The TaskDetails is kept on the row so edit and delete can reach the task and
@@ -523,7 +529,9 @@ Public Class frmSetup2
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Goes to the result box of the tab the job was run from, so that
+            ' worker_RunWorkerCompleted does not report success.
+            SetError(ex.Message, Errors.ImportError)
         Finally
             ' Set in Finally so anything waiting on the event is released even when a job fails.
             worker.AutoResetEvent.Set()

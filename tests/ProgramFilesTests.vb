@@ -45,9 +45,9 @@ Public Class ProgramFilesTests
 
         Assert.Equal("nightly.bat", loaded.MakeBatchFile())
         Dim bat = System.IO.File.ReadAllLines(_dir & "nightly.bat")
-        Assert.Contains(bat, Function(l) l.StartsWith("Snap.exe /export parts PartName out.csv"))
-        Assert.Contains("del out.csv", bat)
-        Assert.Contains("del " & _dir & "parts.keys", bat)
+        Assert.Contains(bat, Function(l) l.StartsWith("Snap.exe /export parts PartName out.csv") AndAlso l.EndsWith(".txt."" 2>&1") AndAlso l.Contains(" >> """))
+        Assert.Contains("del ""out.csv""", bat)
+        Assert.Contains("del """ & _dir & "parts.keys""", bat)
     End Sub
 
     <Fact>

@@ -44,17 +44,29 @@ Public Class SchedulerTests
         Assert.Single(_sched.GetAllTasks())
     End Sub
 
-    <Fact>
-    Public Sub TheRepetitionIsReadBackFromTheDescription()
-        Dim rep As New Snap.TaskDetails()
-        rep.repDesc = "00:30:00 Minute " & Date.Today.AddHours(9).ToString() & " " & Date.Today.AddHours(17).ToString()
-        _sched.CreateTask(_cmd, New List(Of Trigger) From {Weekly(9)}, "Repeating", "every half hour", rep)
-        Dim task = Assert.Single(_sched.GetAllTasks())
-        Assert.Equal(TimeSpan.FromMinutes(30), task.repTimeInterval)
-        Assert.Equal(Snap.Scheduler.TimeTypes.Minute, task.reptimeType)
-        Assert.Equal(Date.Today.AddHours(9), task.repStartTime)
-        Assert.Equal(Date.Today.AddHours(17), task.repEndTime)
-        Assert.Equal("every half hour", task.Description)
+    <Theory>
+    <InlineData("en-US", "5:00:00 PM")>
+    <InlineData("de-DE", "17:00:00")>
+    Public Sub TheRepetitionIsReadBackFromTheDescriptionAndListed(culture As String, endTime As String)
+        Dim before = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
+        Try
+            Dim rep As New Snap.TaskDetails()
+            rep.repDesc = "00:30:00 Minute " & Date.Today.AddHours(9).ToString() & " " & Date.Today.AddHours(17).ToString()
+            _sched.CreateTask(_cmd, New List(Of Trigger) From {Weekly(9)}, "Repeating", "every half hour", rep)
+            Dim task = Assert.Single(_sched.GetAllTasks())
+            Assert.Equal(TimeSpan.FromMinutes(30), task.repTimeInterval)
+            Assert.Equal(Snap.Scheduler.TimeTypes.Minute, task.reptimeType)
+            Assert.Equal(Date.Today.AddHours(9), task.repStartTime)
+            Assert.Equal(Date.Today.AddHours(17), task.repEndTime)
+            Assert.Equal("every half hour", task.Description)
+            Using form As New Snap.frmSetup2()
+                form.GetType().GetMethod("LoadTasks", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, Nothing)
+                Assert.EndsWith(", repeating every 30 minutes until " & endTime, form.lvTasks.Items(0).SubItems(3).Text)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = before
+        End Try
     End Sub
 
     <Fact>

@@ -48,7 +48,14 @@ Namespace Microsoft.Win32.TaskScheduler
     End Module
 
     Public Class TaskService
+        Implements IDisposable
         Public ReadOnly Property RootFolder As New TaskFolder()
+
+        ''' <summary>
+        ''' Each call reads or writes the file and closes it again, so nothing stays open to release.
+        ''' </summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
 
         Public Function NewTask() As TaskDefinition
             Return New TaskDefinition()
