@@ -56,14 +56,18 @@ Public Class PrintQueue
                 Me.Dispose()
                 Exit Sub
             End If
-            ' When the last label threw, the queue is empty but not disposed: the queue ends here.
+            ' A queue that ran empty without being disposed (the progress report threw) ends here.
             If _labelQueue.Count = 0 Then Dispose() : Exit Sub
 
             Dim j As String = _labelQueue.Dequeue
 
-            ' The label is already dequeued. An exception here is swallowed by
-            ' System.Timers.Timer, and ticking continues.
-            _printer.PrintLabel(j)
+            ' The label is already dequeued. A failed send is reported (System.Timers.Timer would
+            ' swallow it, and the job would look printed), and ticking continues.
+            Try
+                _printer.PrintLabel(j)
+            Catch ex As Exception
+                SetError(ex.Message, Errors.ConnectionError)
+            End Try
             If _worker IsNot Nothing Then
                 ' _initialCount is above zero here because the timer only runs when the queue had
                 ' items. For example, 10 labels after the 3rd gives 3/10, which reports 30.

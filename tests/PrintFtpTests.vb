@@ -19,6 +19,10 @@ Public Class PrintFtpTests
         Assert.DoesNotContain(_tag & "-missing", labels)
         Dim retry = System.IO.File.ReadAllLines(Path.Combine(snap.SnapDir, "PartLabel.retry"))
         Assert.Equal({_tag.ToLower() & "-missing"}, retry.Select(Function(l) l.Substring(32)).ToArray())
+
+        p = snap.Run(True, "/print", "PartLabel", "PartName", "print.csv", "127.0.0.1:1", "True")
+        Assert.Contains("PRINT ERROR", p.StdErr)
+        Assert.DoesNotContain("printed successfully", p.StdErr)
     End Sub
 
     <Fact>
