@@ -47,8 +47,9 @@ Public Class Output
 
         ' Header and data lines get their bar as the Unicode character already, so that the
         ' mapping below leaves their cell text as it is.
+        Dim fmLine As String = fmString.Replace(Chr(&HB3), ChrW(9474))
         'Field headers
-        sb.Append(ChrW(9474) & String.Format(fmString.Replace(Chr(&HB3), ChrW(9474)), fields.ToArray))
+        sb.Append(ChrW(9474) & String.Format(fmLine, fields.ToArray))
         sb.Append(vbCrLf)
 
         'Header separator
@@ -61,7 +62,7 @@ Public Class Output
             For Each col As DataColumn In dt.Columns
                 rowVals.Add(row.Item(col.Ordinal).ToString)
             Next
-            sb.Append(ChrW(9474) & String.Format(fmString.Replace(Chr(&HB3), ChrW(9474)), rowVals.ToArray))
+            sb.Append(ChrW(9474) & String.Format(fmLine, rowVals.ToArray))
             sb.Append(vbCrLf)
         Next
 
