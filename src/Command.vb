@@ -358,11 +358,11 @@ Public Class Command
                 ShowUseage()
             Case Action.ShowQuota
                 conn.ShowQuota()
-                Environment.Exit(-2147479807)
+                Environment.Exit(Errors.NothingToDo)
             Case Action.TestConnection
                 conn.RunTest()
                 Console.WriteLine("Successful test.")
-                Environment.Exit(-2147479807)
+                Environment.Exit(Errors.NothingToDo)
             Case Action.ImportExport
                 Select Case _direction
                     Case Direction.Import

@@ -79,12 +79,12 @@ Class Connector
         'Show columns
         If _datatype = "?" Then
             ShowDataTypes(Direction.Export)
-            Environment.Exit(-2147479807)
+            Environment.Exit(Errors.NothingToDo)
         End If
 
         If _columns = "?" Then
             ShowColumns(_datatype, Direction.Export)
-            Environment.Exit(-2147479807)
+            Environment.Exit(Errors.NothingToDo)
         End If
 
         'Try opening file
@@ -662,12 +662,12 @@ Class Connector
 
         If _datatype = "?" Then
             ShowDataTypes(Direction.Import)
-            Environment.Exit(-2147479807)
+            Environment.Exit(Errors.NothingToDo)
         End If
 
         If _columns = "?" Then
             ShowColumns(_datatype, Direction.Import)
-            Environment.Exit(-2147479807)
+            Environment.Exit(Errors.NothingToDo)
         End If
 
         Dim pbuffer As String()

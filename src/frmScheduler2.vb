@@ -77,7 +77,7 @@ Partial Public Class frmScheduler2
                     ' Called directly so the repetition controls are enabled and dtpTime disabled,
                     ' whether or not setting Checked raised the event.
                     chkRepitition_CheckedChanged(Nothing)
-                    If t.reptimeType = 0 Then
+                    If t.reptimeType = Scheduler.TimeTypes.Minute Then
                         Me.rbMinutes.Select()
                         Me.rbMinutes.Checked = True
                         ' The stored interval is rounded to a whole count. A 90 minute interval
@@ -174,13 +174,13 @@ Partial Public Class frmScheduler2
         ' 2^4 Thursday
         ' 2^5 Friday
         ' 2^6 Saturday
-        chkSat.Checked = days And 64
-        chkFri.Checked = days And 32
-        chkThurs.Checked = days And 16
-        chkWed.Checked = days And 8
-        chkTues.Checked = days And 4
-        chkMon.Checked = days And 2
-        chkSun.Checked = days And 1
+        chkSat.Checked = days And DaysOfTheWeek.Saturday
+        chkFri.Checked = days And DaysOfTheWeek.Friday
+        chkThurs.Checked = days And DaysOfTheWeek.Thursday
+        chkWed.Checked = days And DaysOfTheWeek.Wednesday
+        chkTues.Checked = days And DaysOfTheWeek.Tuesday
+        chkMon.Checked = days And DaysOfTheWeek.Monday
+        chkSun.Checked = days And DaysOfTheWeek.Sunday
     End Sub
     Private Sub LoadJobs(ByVal jobs As ArrayList)
         sched = New Scheduler

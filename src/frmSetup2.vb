@@ -329,10 +329,10 @@ Public Class frmSetup2
                         ' The end time of day in the current culture, with or without a designator.
                         Dim endTime As String = task.repEndTime.ToLongTimeString
                         Dim time As Integer
-                        ' reptimeType 0 means minutes, anything else means hours. Assigning to
+                        ' Minute means minutes, anything else means hours. Assigning to
                         ' Integer rounds half to even, so 1.5 hours shows as 2 and 2.5 hours also
                         ' shows as 2.
-                        If task.reptimeType = 0 Then
+                        If task.reptimeType = Scheduler.TimeTypes.Minute Then
                             time = task.repTimeInterval.TotalMinutes
                         Else
                             time = task.repTimeInterval.TotalHours
