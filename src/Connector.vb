@@ -360,7 +360,7 @@ Class Connector
                             Case "PartLabel"
                                 Dim PartName = GetLabelValue(row, cols, "PartName")
                                 Dim PartNumber As String = oWS.PartID(PartName)
-                                lastchange = oNote.GenericTeplateSQLReplace(cmd.DataType, "PartID", oWS.PartID(GetLabelValue(row, cols, "PartName")))
+                                lastchange = oNote.GenericTeplateSQLReplace(cmd.DataType, "PartID", PartNumber)
                             Case "WHLabel"
                                 lastchange = oNote.GenericTemplate("WHLabel")
                                 lastchange = lastchange.Replace("{WHName}", GetLabelValue(row, cols, "Bin"))
@@ -500,15 +500,12 @@ Class Connector
         ftp.StartInfo = ftpargs
         ftp.Start()
 
-        Dim total As String = ""
         ' Reading to the end of output waits until ftp.exe exits. Each non-empty line is passed on
         ' as a problem message.
         While Not ftp.StandardOutput.EndOfStream
             Dim line As String = ftp.StandardOutput.ReadLine
-            Dim linea As String = line
-            total &= vbCrLf & line
-            If Not String.IsNullOrEmpty(linea) Then
-                SetProblem(linea)
+            If Not String.IsNullOrEmpty(line) Then
+                SetProblem(line)
             End If
         End While
         ' The script holds the password in plain text and is deleted once the transfer is over.
@@ -575,10 +572,9 @@ Class Connector
 
                 If (result._failedRows IsNot Nothing AndAlso result._failedRows.Length > 0) Then
                     For Each fr As SCOUT_Dump.FailedRow In result._failedRows
-                        Dim trickTheCompiler As SCOUT_Dump.FailedRow = fr
                         ' _rowNumber is made absolute before it is used to index linenum, values
                         ' and rows below.
-                        trickTheCompiler._rowNumber += row
+                        fr._rowNumber += row
                         failedRows.Add(fr)
                         If (fr._retryRowIfUnchanged) Then
                             retryRows.Add(New FindChanges.RetryInfo(Now, linenum(fr._rowNumber), values(fr._rowNumber), rows(fr._rowNumber)))

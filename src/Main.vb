@@ -42,7 +42,6 @@ Module Main
         If Not IO.Directory.Exists(LogDirectory) Then
             IO.Directory.CreateDirectory(LogDirectory)
         End If
-        Dim r As Boolean = Debugger.IsAttached
         mySettings = Settings.Load()
         ' With no arguments the setup window opens, and only that path loads the saved master
         ' jobs.

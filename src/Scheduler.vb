@@ -312,7 +312,7 @@ Public Class Scheduler
             td.repTimeInterval = TimeSpan.Parse(reptestArray(0))
             ' The name must match a TimeTypes member exactly, since Enum.Parse here is
             ' case-sensitive.
-            td.reptimeType = CType(CInt([Enum].Parse(GetType(TimeTypes), reptestArray(1))), TimeTypes)
+            td.reptimeType = CType([Enum].Parse(GetType(TimeTypes), reptestArray(1)), TimeTypes)
             Dim timeTokens As Integer = (reptestArray.Length - 2) \ 2
             td.repStartTime = DateTime.Parse(String.Join(" ", reptestArray, 2, timeTokens))
             td.repEndTime = DateTime.Parse(String.Join(" ", reptestArray, 2 + timeTokens, timeTokens))

@@ -154,7 +154,6 @@ Public Class frmJob2
                 gb1.Enabled = False
                 dsDataTypes = con.GetTemplateList()
                 cmbDataType.DisplayMember = dsDataTypes.Tables(0).Columns(0).ColumnName
-                Dim temp As String = dsDataTypes.Tables(0).Columns(0).ColumnName
                 cmbDataType.ValueMember = dsDataTypes.Tables(0).Columns(0).ColumnName
                 cmbDataType.DataSource = dsDataTypes.Tables(0)
                 Return

@@ -44,16 +44,8 @@ Partial Public Class frmScheduler2
 
         For index = 0 To lvJobs.Items.Count - 1 Step 1
             Dim [each] As ListViewItem = lvJobs.Items(index)
-            Dim obj
-            If TypeOf [each].Tag Is Command Then
-                obj = [each].Tag
-            Else
-                obj = [each].Tag
-            End If
-            t.cmd.ToString()
-            obj.ToString()
             ' Compared by ToString because a Tag may hold either a Command or a MasterJob.
-            If t.cmd.ToString() = obj.ToString() Then
+            If t.cmd.ToString() = [each].Tag.ToString() Then
                 lvJobs.Items(index).Selected = True
             End If
         Next
@@ -367,7 +359,6 @@ Partial Public Class frmScheduler2
         Dim daysList As New List(Of Integer)(31)
         runOnLastDay = False
         For index = 0 To Me.monthlyDays.SelectedItems.Length - 1 Step 1
-            Dim item As String = CType(monthlyDays.SelectedItems(index), TextValueItem(Of Object)).Value
             If CType(monthlyDays.SelectedItems(index), TextValueItem(Of Object)).Value.ToString() = "Last" Then
                 runOnLastDay = True
             Else

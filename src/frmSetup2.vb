@@ -360,7 +360,6 @@ Public Class frmSetup2
 
     Private Sub btnSchedEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSchedEdit.Click
         If lvTasks.SelectedItems.Count > 0 Then
-            Dim cmd = lvTasks.SelectedItems(0).Tag
             Dim frmScheduler As New frmScheduler2(alJobs, lvTasks.SelectedItems(0).Tag)
             frmScheduler.ShowDialog()
             LoadTasks()
@@ -510,7 +509,6 @@ Public Class frmSetup2
             ElseIf TypeOf (e.Argument) Is PrintQueue Then
                 e.Argument.Execute()
             Else
-                Dim list As List(Of String) = e.Argument.GetAllCommands()
                 ' Commands run in order. An exception stops the remaining ones and also skips the
                 ' clean-up.
                 For Each str As String In e.Argument.GetAllCommands
