@@ -59,12 +59,12 @@ Public Class PrintQueue
             ' A queue that ran empty without being disposed (the progress report threw) ends here.
             If _labelQueue.Count = 0 Then Dispose() : Exit Sub
 
-            Dim j As String = _labelQueue.Dequeue
+            Dim label As String = _labelQueue.Dequeue
 
             ' The label is already dequeued. A failed send is reported (System.Timers.Timer would
             ' swallow it, and the job would look printed), and ticking continues.
             Try
-                _printer.PrintLabel(j)
+                _printer.PrintLabel(label)
             Catch ex As Exception
                 SetError(ex.Message, Errors.ConnectionError)
             End Try

@@ -278,12 +278,12 @@ Public Class frmJob2
                 oWS = New SCOUT_Dump.Dump
                 oWS.PreAuthenticate = True
                 Dim uname As String = Main.mySettings.Username
-                Dim pswword As String = Main.mySettings.UnencryptedPassword
+                Dim password As String = Main.mySettings.UnencryptedPassword
 
                 ' Credentials are only attached when at least one of the username or password is
                 ' non-empty.
-                If uname <> "" OrElse pswword <> "" Then
-                    oWS.Credentials = New System.Net.NetworkCredential(uname, pswword)
+                If uname <> "" OrElse password <> "" Then
+                    oWS.Credentials = New System.Net.NetworkCredential(uname, password)
                 End If
 
                 ' The web service address is built by putting the configured website in place of
@@ -536,8 +536,8 @@ Public Class frmJob2
             ' If the selected column is required, make sure there will be one left
             If drArray.Length > 0 AndAlso drArray(0)("required").ToString.ToLower.IndexOf("yes") <> -1 Then
                 Dim count As Integer = 0
-                For Each index As String In lstUsed.Items
-                    If index = lstUsed.Items(lstUsed.SelectedIndex) Then
+                For Each column As String In lstUsed.Items
+                    If column = lstUsed.Items(lstUsed.SelectedIndex) Then
                         count += 1
                     End If
                 Next

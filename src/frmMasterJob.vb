@@ -24,9 +24,9 @@ Public Class frmMasterJob
         ' Done reads back when saving.
         For Each cmd As String In mj._cmdList
             Dim c As Command = New Command(cmd)
-            Dim i As New ListViewItem(New String() {c.Direction.ToString, c.DataType, c.Columns, c.FileName})
-            i.Tag = c
-            lvAdded.Items.Add(i)
+            Dim item As New ListViewItem(New String() {c.Direction.ToString, c.DataType, c.Columns, c.FileName})
+            item.Tag = c
+            lvAdded.Items.Add(item)
 
         Next
     End Sub
@@ -42,9 +42,9 @@ Public Class frmMasterJob
         'Adding directions each with appropriate variables
 
         For Each c As Command In Me.Tag
-            Dim i As New ListViewItem(New String() {c.Direction.ToString, c.DataType, c.Columns, c.FileName})
-            i.Tag = c
-            lvJobs.Items.Add(i)
+            Dim item As New ListViewItem(New String() {c.Direction.ToString, c.DataType, c.Columns, c.FileName})
+            item.Tag = c
+            lvJobs.Items.Add(item)
         Next
 
     End Sub

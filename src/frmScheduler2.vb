@@ -43,9 +43,9 @@ Partial Public Class frmScheduler2
         PrepMonthlyBox()
 
         For index = 0 To lvJobs.Items.Count - 1 Step 1
-            Dim [each] As ListViewItem = lvJobs.Items(index)
+            Dim item As ListViewItem = lvJobs.Items(index)
             ' Compared by ToString because a Tag may hold either a Command or a MasterJob.
-            If t.cmd.ToString() = [each].Tag.ToString() Then
+            If t.cmd.ToString() = item.Tag.ToString() Then
                 lvJobs.Items(index).Selected = True
             End If
         Next
@@ -95,11 +95,11 @@ Partial Public Class frmScheduler2
 
             Case TaskTriggerType.Monthly
                 Me.monthlyMonths.CheckedFlagValue = trig.MonthsOfYear
-                For Each [each] As Integer In trig.DaysOfMonth
+                For Each day As Integer In trig.DaysOfMonth
                     ' Day N sits at index N - 1 because PrepMonthlyBox adds 1 to 31 in order
                     ' before "Last". Day 15 checks index 14. PrepMonthlyBox must run before this,
                     ' as it does in this constructor.
-                    Me.monthlyDays.SetItemChecked([each] - 1, True)
+                    Me.monthlyDays.SetItemChecked(day - 1, True)
                 Next
                 runOnLastDay = trig.RunOnLastDayOfMonth
                 If runOnLastDay Then
