@@ -409,6 +409,7 @@ Public Class frmSetup2
                 lvMJ.Items.Add(lvi)
             Next
         End If
+        lvMJ_SelectedIndexChanged(Nothing, Nothing)
     End Sub
 
     Private Sub lvMJ_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles lvMJ.SelectedIndexChanged

@@ -51,6 +51,22 @@ Public Class ProgramFilesTests
     End Sub
 
     <Fact>
+    Public Sub TheJobGroupsTabTurnsEditOffWhenItsListIsRefilled()
+        Dim group As New Snap.MasterJob("weekly")
+        group.AddCommand(New Snap.Command("Snap.exe /export parts PartName out.csv ""#"" True 100"))
+        Snap.Main.mySettings = New Snap.Settings() With {.Username = "u", .Website = "localhost", .Password = Text.Encoding.Unicode.GetBytes("p")}
+        Using form As New Snap.frmSetup2()
+            form.Show()
+            form.TabControl1.SelectedTab = form.tabMasterJobs
+            form.lvMJ.Items(0).Selected = True
+            Assert.True(form.btnMJEdit.Enabled)
+            form.GetType().GetMethod("LoadMasterJobs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, Nothing)
+            Assert.False(form.btnMJEdit.Enabled)
+        End Using
+        Snap.MasterJob.GetAllJobs().Remove(group)
+    End Sub
+
+    <Fact>
     Public Sub ARowWaitingForItsRetryIsHeldBackUntilItsWaitIsOverOrItsDataChanges()
         Dim csv = _dir & "parts.csv"
         System.IO.File.WriteAllLines(csv, {"PartName,Cost", "Bolt,3"})
